@@ -1,0 +1,6 @@
+Imports WizardPanel
+
+Partial Public Class WizAlarms
+    Inherits WizardPanel.WizardPanel
+
+End Class

@@ -1,0 +1,16 @@
+''' <summary>
+''' Wizard page base; derived pages set the title through the Protected Friend lblTitle.
+''' </summary>
+Public Class FullPanel
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+End Class
