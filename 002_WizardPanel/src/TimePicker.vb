@@ -94,6 +94,25 @@ Public Class TimePicker
     End Function 'ValueString 
 
     ''' <summary>
+    ''' Takes a typed HH:mm or HH:mm:ss as the time of the date shown. The wheel offset is added
+    ''' back, so Value then returns the typed time. On the 12-hour clock the shown half of the day
+    ''' is kept. Text that is not a time leaves Value as it was.
+    ''' </summary>
+    Private Sub SetValue(ByVal s As String)
+        Dim parts() As String = s.Trim.Split(":"c)
+        Dim hh, mm, ss As Integer
+        If parts.Length < 2 OrElse parts.Length > 3 Then Exit Sub
+        If Not Integer.TryParse(parts(0), hh) OrElse Not Integer.TryParse(parts(1), mm) Then Exit Sub
+        If parts.Length = 3 AndAlso Not Integer.TryParse(parts(2), ss) Then Exit Sub
+        If m_12HourClock Then
+            If hh < 1 OrElse hh > 12 Then Exit Sub
+            hh = (hh Mod 12) + If(Value.Hour >= 12, 12, 0)
+        End If
+        If hh < 0 OrElse hh > 23 OrElse mm < 0 OrElse mm > 59 OrElse ss < 0 OrElse ss > 59 Then Exit Sub
+        m_Value = Value.Date.Add(New TimeSpan(hh, mm, ss)).Add(m_Offset)
+    End Sub 'SetValue 
+
+    ''' <summary>
     ''' If the trimmed text has no colon, or trimming throws, focus is held and the text is
     ''' rewritten from Value. Text containing a colon passes without being parsed.
     ''' </summary>
