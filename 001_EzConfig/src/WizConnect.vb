@@ -25,7 +25,7 @@ Public Class WizConnect
             If My.Settings.ExpertMode = False Then
                 ' Path resolves against the working directory; if loading fails, the catch keeps
                 ' the link hidden.
-                Picture.Image = Image.FromFile(".\PlugAni2.gif")
+                Picture.Image = Image.FromFile("PlugAni2.gif")
                 LinkLabel1.Visible = False
             Else
                 LinkLabel1.Visible = True
@@ -36,7 +36,7 @@ Public Class WizConnect
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Picture.Image = Image.FromFile(".\PlugAni2.gif")
+        Picture.Image = Image.FromFile("PlugAni2.gif")
         LinkLabel1.Visible = False
     End Sub
 End Class

@@ -25,6 +25,7 @@ Partial Class TELVERIA_UpDownCtl
         '
         'UpDownCtl
         '
+        Me.UpDownCtl.ForeColor = System.Drawing.SystemColors.WindowText
         Me.UpDownCtl.Location = New System.Drawing.Point(0, 0)
         Me.UpDownCtl.Name = "UpDownCtl"
         Me.UpDownCtl.Size = New System.Drawing.Size(64, 20)
