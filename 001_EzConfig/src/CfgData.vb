@@ -794,6 +794,15 @@
          End If
       End Set
    End Property
+   ''' <summary>
+   ''' True for a Grob aircraft type; GetLabel then gives the fuel and oil gauges the Grob panel's
+   ''' short names.
+   ''' </summary>
+   Public ReadOnly Property GROB_Display() As Boolean
+      Get
+         Return m_AC_TYPE IsNot Nothing AndAlso m_AC_TYPE.Trim.ToUpper.StartsWith("GROB")
+      End Get
+   End Property
    Public Property FuelCalState() As FUEL_CAL_STATE
       Get
          Return m_FuelCalState
@@ -1177,7 +1186,8 @@
    End Property
 #End Region
 #Region " array data "
-   Public Function CHT_Enabled(ByVal Cyl As Integer) As Boolean
+   Public Property CHT_Enabled(ByVal Cyl As Integer) As Boolean
+      Get
       Select Case Cyl
          Case 0
             ' VB's And binds tighter than Or, so this reads as (cfg0 And the cfg0 CHT mask) Or
@@ -1203,11 +1213,9 @@
          Case 9
             Return IIf(cfg1 And Cfg1Bits.CHT9_Enable, True, False)
       End Select
-   End Function
-   ''' <summary>
-   ''' 0 and numbers outside 1 to 9 do nothing; there is no setter for all cylinders at once.
-   ''' </summary>
-   Public Sub CHT_Enabled(ByVal Cyl As Integer, ByVal enabled As Boolean)
+      End Get
+      ' 0 and numbers outside 1 to 9 do nothing; there is no setter for all cylinders at once.
+      Set(ByVal enabled As Boolean)
       Select Case Cyl
          Case 1
             SetBitVal(cfg0, Cfg0Bits.CHT1_Enable, enabled)
@@ -1228,13 +1236,15 @@
          Case 9
             SetBitVal(cfg1, Cfg1Bits.CHT9_Enable, enabled)
       End Select
-   End Sub
+      End Set
+   End Property
 
    ''' <summary>
    ''' Cyl is a Byte, so an argument outside 0 to 255 fails on conversion before the Select. 0 tests
    ''' EGT1 to EGT9 together through &amp;H7FC.
    ''' </summary>
-   Public Function EGT_Enabled(ByVal Cyl As Byte) As Boolean
+   Public Property EGT_Enabled(ByVal Cyl As Byte) As Boolean
+      Get
       Select Case Cyl
          Case 0
             Return IIf(cfg0 And Cfg0Bits.EGT_Any_Enabled, True, False)
@@ -1257,8 +1267,8 @@
          Case 9
             Return IIf(cfg0 And Cfg0Bits.EGT9_Enable, True, False)
       End Select
-   End Function
-   Public Sub EGT_Enabled(ByVal Cyl As Integer, ByVal enabled As Boolean)
+      End Get
+      Set(ByVal enabled As Boolean)
       Select Case Cyl
          Case 1
             SetBitVal(cfg0, Cfg0Bits.EGT1_Enable, enabled)
@@ -1279,7 +1289,8 @@
          Case 9
             SetBitVal(cfg0, Cfg0Bits.EGT9_Enable, enabled)
       End Select
-   End Sub
+      End Set
+   End Property
    Public Property Amp1_Enable() As Boolean
       Get
          Return (cfg0 And (Cfg0Bits.AMP1_Enable))

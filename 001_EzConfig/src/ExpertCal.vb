@@ -23,7 +23,7 @@ Public Class ExpertCal
 
         If Not EDM.Offline Then
             Try
-                If (My.Settings.DebugLevel And DebugFlags.ShowEDMData) Then
+                If (My.Settings.DebugLevel And DEBUG_FLAGS.CALIBRATION_DISPLAY) Then
                     cdf = New CalDataForm
                     cdf.Show()
                 End If
@@ -166,12 +166,12 @@ Public Class ExpertCal
         Try
             ' The factory panel is shown for model 950 or with the CtlACTT debug flag. The serial
             ' number, Clear All and datalog tools appear only with CtlACTT.
-            If ((EDM.ModelNumber = 950) Or (My.Settings.DebugLevel And DebugFlags.CtlACTT)) Then
+            If ((EDM.ModelNumber = 950) Or (My.Settings.DebugLevel And DEBUG_FLAGS.FACTORY_CALIBRATION)) Then
                 CurOAT = EDM.GetOAT
                 OATUpDown.Value = CurOAT
                 FactoryPanel.Visible = True
             End If
-            If (My.Settings.DebugLevel And DebugFlags.CtlACTT) Then
+            If (My.Settings.DebugLevel And DEBUG_FLAGS.FACTORY_CALIBRATION) Then
                 Me.tbSerialNo.Text = EDM.SerialNumber
                 tbSerialNo.Visible = True
                 btnSetSN.Visible = True

@@ -119,10 +119,10 @@
                     ' A second limit of 0 sets flags to 20 outright, which drops the decimal bit.
                     ' Otherwise a negative first limit gives center zero with upper blink (4 +
                     ' 16), and any other gives zero floor with upper blink (8 + 16).
-                    If m_limit.Item(1) = 0 Then
+                    If m_limit.RangeData(1) = 0 Then
                         flags = 20
                     Else
-                        If m_limit.Item(0) < 0 Then
+                        If m_limit.RangeData(0) < 0 Then
                             flags = flags Or 20
                         Else
                             flags = flags Or 24
@@ -336,12 +336,12 @@
             If (My.Settings.DebugLevel And &H400) <> 0 Then
                 ' DebugLevel bit &H400 dumps all six raw limits, whatever RangeCnt is.
                 str &= m_limit.RangeCnt.ToString & ", "
-                str &= m_limit.Item(0).ToString & ", "
-                str &= m_limit.Item(1).ToString & ", "
-                str &= m_limit.Item(2).ToString & ", "
-                str &= m_limit.Item(3).ToString & ", "
-                str &= m_limit.Item(4).ToString & ", "
-                str &= m_limit.Item(5).ToString & vbCr
+                str &= m_limit.RangeData(0).ToString & ", "
+                str &= m_limit.RangeData(1).ToString & ", "
+                str &= m_limit.RangeData(2).ToString & ", "
+                str &= m_limit.RangeData(3).ToString & ", "
+                str &= m_limit.RangeData(4).ToString & ", "
+                str &= m_limit.RangeData(5).ToString & vbCr
             End If
             str &= "Units = "
             For i = 0 To 7

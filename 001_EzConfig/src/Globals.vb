@@ -256,6 +256,25 @@ Module Globals
 
         INVALID = &HFF
 
+        ' Names the display page compares with a gauge's limit_idx. The TURB_ ones and ldsOat
+        ' are TURB_DATA values, which a turbine gauge carries as its limit index; the others
+        ' are the piston indexes above. Both TIT probes and both twin MAP gauges share one limit.
+        TURB_AMP1 = TURB_DATA.AMPS1_IDX
+        TURB_AMP2 = TURB_DATA.AMPS2_IDX
+        TURB_ITT = TURB_DATA.ITT_IDX
+        TURB_OAT = TURB_DATA.OAT_IDX
+        TURB_VOLT1 = TURB_DATA.BATT1_IDX
+        TURB_VOLT2 = TURB_DATA.BATT2_IDX
+        ldsOat = TURB_DATA.OAT_IDX
+        AMP = AMPS_MAP_IDX
+        BVOLT = BAT_MAP_IDX
+        OAT = OAT_MAP_IDX
+        TIT1 = TIT_MAP_IDX
+        TIT2 = TIT_MAP_IDX
+        MAP_T1 = MAP_MAP_IDX
+        MAP_T2 = MAP_MAP_IDX
+        ldsEgt = EGT_MAP_IDX
+
     End Enum
 
     '// end key flags register attributes
@@ -276,7 +295,7 @@ Module Globals
     '----------------------------------------------------------------------
     '   Debugging definitions
     '----------------------------------------------------------------------
-    Public Enum DBGLVL As Integer
+    Public Enum DEBUG_FLAGS As Integer
         ''' <summary>
         ''' Each level is a separate bit.
         ''' </summary>
@@ -286,6 +305,11 @@ Module Globals
         ACTYPE_RESET = &H1000
         TELVERIA_DEBUGGING2 = &H2000
         TELVERIA_DEVELOPER = &H4000
+        ' The same bits under the names EDM9xx tests: &H400 is also the bit CfgData and Gauge
+        ' test (as 1024) for their data dumps.
+        NV_DATA = TELVERIA_DEBUGGING
+        EXCEPTIONS = TELVERIA_DEBUGGING2
+        NO_BETA_WARNING = TELVERIA_DEVELOPER
     End Enum
 
     '----------------------------------------------------------------------

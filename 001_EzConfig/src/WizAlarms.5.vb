@@ -2,8 +2,6 @@ Partial Public Class WizAlarms
     Inherits WizardPanel.WizardPanel
 
 
-    Private Property Status As String
-
     ''' <summary>
     ''' Fills the alarm controls from EDM.Cfg and the gauge limits, picking the turbine or piston
     ''' layout, then sets which controls show and the unit labels. Any failure is caught here, so
