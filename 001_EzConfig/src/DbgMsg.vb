@@ -10,6 +10,14 @@ Public Class DbgMsg
   Private DbgLog As StreamWriter
   Private DbgLogName As String
 
+  Public Sub New()
+    MyBase.New()
+
+    'This call is required by the Windows Form Designer.
+    InitializeComponent()
+
+  End Sub
+
   Public Sub UpdateWindowPostion(ByRef parent As System.Windows.Forms.Form)
     ' Places the window just below the parent, left edges aligned.
     Me.Location = New System.Drawing.Point(parent.Location.X, parent.Location.Y + parent.Height)

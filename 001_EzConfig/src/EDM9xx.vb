@@ -302,6 +302,55 @@ Partial Public Class EDM9xx
         Next
     End Sub
 
+    ''' <summary>
+    ''' Converts a fuel gauge's limits to other fuel units. Index 0 values are held in tenths and
+    ''' the others whole, which the ConvertUnits multipliers already allow for, so the decimal bit
+    ''' of dp_loc follows the new index. The unit text becomes the new fuel flow or quantity unit;
+    ''' FuelUnitsIndex then gives the MPG gauge its own label, units and flags.
+    ''' </summary>
+    Private Sub ConvertGaugeUnits(ByVal g As Gauge, ByVal from_units As Int32, ByVal to_units As Int32)
+        Dim ff_idx As Integer = IIf(TurbineMode(), TURB_DATA.FUEL_FLOW_IDX, MFD_MAP_IDX.FF_MAP_IDX)
+
+        ConvertRangeData(m_Limits(g.DispCfg.limit_idx), from_units, to_units)
+        g.DispCfg.dp_loc = (g.DispCfg.dp_loc And &HFE) Or IIf(to_units = 0, 1, 0)
+        g.DispCfg.SetUnits(IIf(g.DispCfg.limit_idx = ff_idx, FuelFlowUnits(to_units), FuelUnits(to_units)))
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the two tank level gauges' full scale at the tank sizes, in gauge units (tenths for
+    ''' index 0). With an aux tank, or a single main tank, they show the main and aux tanks; two main
+    ''' tanks alone split the main size. A low alarm point above the new top is brought down to it.
+    ''' </summary>
+    Private Sub EnforceTankSizes()
+        Dim mult As Integer = IIf(m_Cfg.units_idx > 0, 1, 10)
+        Dim lft, rht As Integer
+        Dim sizes() As Integer
+
+        If TurbineMode() Then
+            lft = TURB_DATA.LVL_LFT_IDX
+            rht = TURB_DATA.LVL_RHT_IDX
+        Else
+            lft = MFD_MAP_IDX.LTL_MAP_IDX
+            rht = MFD_MAP_IDX.RTL_MAP_IDX
+        End If
+        If AuxTankCount > 0 Or MainTankCount < 2 Then
+            sizes = New Integer() {m_Cfg.main_tank * mult, m_Cfg.aux_tank * mult}
+        Else
+            sizes = New Integer() {m_Cfg.main_tank * mult / 2, m_Cfg.main_tank * mult / 2}
+        End If
+
+        For Each idx As Integer In New Integer() {lft, rht}
+            Dim l As LimitData = m_Limits(idx)
+            Dim top As Integer = sizes(IIf(idx = lft, 0, 1))
+            If l Is Nothing Or top <= 0 Or top > Short.MaxValue Then Continue For
+            If l(l.RangeCnt - 1) <> top Then
+                l(l.RangeCnt - 1) = top
+                If l.RangeCnt > 2 AndAlso l(1) > top Then l(1) = top
+                DisplayChanged = True
+            End If
+        Next
+    End Sub
+
     Public Property FuelUnitsIndex() As Int32
         Get
             Return m_Cfg.units_idx
@@ -321,14 +370,16 @@ Partial Public Class EDM9xx
                             ' Tank sizes are rescaled by 10 when leaving or entering index 0. For
                             ' example, 500 converted into index 0 is 500 / 0.580999 ≈ 860.6, then
                             ' / 10 → 86.
+                            ' Both sizes are stored directly, so EnforceTankSizes does not run
+                            ' before units_idx changes; the level gauges are converted below.
                             If m_Cfg.units_idx = 0 Then 'From gallons
-                                MainTankSize = ConvertUnits(MainTankSize * 10, m_Cfg.units_idx, Value)
+                                m_Cfg.main_tank = ConvertUnits(MainTankSize * 10, m_Cfg.units_idx, Value)
                                 m_Cfg.aux_tank = ConvertUnits(m_Cfg.aux_tank * 10, m_Cfg.units_idx, Value)
                             ElseIf Value = 0 Then 'To Gallons
-                                MainTankSize = ConvertUnits(MainTankSize, m_Cfg.units_idx, Value) / 10
+                                m_Cfg.main_tank = ConvertUnits(MainTankSize, m_Cfg.units_idx, Value) / 10
                                 m_Cfg.aux_tank = ConvertUnits(m_Cfg.aux_tank, m_Cfg.units_idx, Value) / 10
                             Else 'other units
-                                MainTankSize = ConvertUnits(MainTankSize, m_Cfg.units_idx, Value)
+                                m_Cfg.main_tank = ConvertUnits(MainTankSize, m_Cfg.units_idx, Value)
                                 m_Cfg.aux_tank = ConvertUnits(m_Cfg.aux_tank, m_Cfg.units_idx, Value)
                             End If
                             ' The low-level alarms are converted without the ×10 tank rescaling.
@@ -1613,6 +1664,47 @@ BuildDefault:
                 End Select
             End If
             If retVal And (Not AutoLoad) Then StatusOut(Globals.GetLabel(limit_idx) & " high limit set to " & CDbl(val) / CDbl(dp))
+            Return True
+        Catch ex As Exception
+            If (My.Settings.DebugLevel And DEBUG_FLAGS.EXCEPTIONS) <> 0 Then DbgOut(ex.ToString)
+        End Try
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Sets the high alarm point on the gauge, moving the top point up with it if needed, then
+    ''' pushes the value into the configuration. The point is the one SetHighLimit(limit_idx) reads:
+    ''' the start of the top band when a high alarm is required, otherwise the top point.
+    ''' </summary>
+    Public Function SetHighLimit(ByRef limit_idx As Byte, ByVal value As Int32, Optional ByVal Only_Non_Primary As Boolean = False) As Boolean
+        Dim limit As LimitData
+        Dim hi As Int32
+
+        Try
+            limit = Globals.EDM.Limits(limit_idx)
+
+            ' Values above 65535 are ignored but still reported as success.
+            If value > 65535 Then
+                Return True
+            End If
+
+            If Only_Non_Primary Then
+                If Not Globals.EDM.IsPrimary(limit_idx) Then
+                    Return False
+                End If
+            End If
+
+            hi = limit.RangeCnt - 1
+            If Globals.EDM.Gauges(limit_idx).HighAlarmReqd And (limit.RangeCnt > 2) Then hi -= 1
+            If limit(hi) <> value Then
+                limit(hi) = value
+                DisplayChanged = True
+            End If
+            If limit(hi) > limit(limit.RangeCnt - 1) Then
+                limit(limit.RangeCnt - 1) = value
+                DisplayChanged = True
+            End If
+            SetHighLimit(limit_idx)
             Return True
         Catch ex As Exception
             If (My.Settings.DebugLevel And DEBUG_FLAGS.EXCEPTIONS) <> 0 Then DbgOut(ex.ToString)

@@ -1555,6 +1555,23 @@ Public Class WizFuel
     End Sub
 
     ''' <summary>
+    ''' Puts the page's tank alarm into a level gauge's low alarm point (point 1), picking the value
+    ''' as SaveTankAlarms does: the aux alarm for the second gauge when an aux tank is on. The point
+    ''' stays inside the scale and above the bottom. Below 107880 an unchecked alarm leaves the
+    ''' limits as they are, and ranges without a low alarm point are left alone.
+    ''' </summary>
+    Private Sub ValidateLimitData(ByVal idx As Integer, ByVal l As LimitData)
+        Dim alarm As Decimal = LVLAlarm.Value
+
+        If l Is Nothing OrElse l.RangeCnt < 3 Then Exit Sub
+        If EDM.FullVersion < 107880 And Not cbTankAlarm.Checked Then Exit Sub
+        If (idx = 7 Or idx = 13) And (LAuxTank.TankEnabled Or RAuxTank.TankEnabled) Then alarm = AuxLVLAlarm.Value
+        alarm = Math.Min(alarm * units_factor, l(l.RangeCnt - 1))
+        l(1) = alarm
+        If l(0) > l(1) Then l(0) = l(1)
+    End Sub
+
+    ''' <summary>
     ''' Two enabled tanks get side or fore/aft labels; 1, 3 or 4 get MAIN/AUX; zero falls to Case
     ''' Else. Fore/aft writes PISTON_LBL instead of the gauge labels.
     ''' </summary>
