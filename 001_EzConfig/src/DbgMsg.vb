@@ -79,7 +79,7 @@ Public Class DbgMsg
         End If
 
         If File.Exists(DbgLogName) Then
-          FullPath = NewDir & "\" & DbgLogName
+          FullPath = Path.Combine(NewDir, DbgLogName)
           File.Move(DbgLogName, FullPath)
         End If
       Catch ex As Exception

@@ -159,7 +159,7 @@ Public Class ExpertCal
             Me.lblDspVer.Text = "Display: " & IIf(EDM.DspVersion > 0, EDM.DspVersion, "N/A")
             ' The relative path is resolved against the current directory. If the file is not
             ' found there, the Catch leaves this label blank.
-            Dim fvi As FileVersionInfo = FileVersionInfo.GetVersionInfo(".\EzConfig.exe")
+            Dim fvi As FileVersionInfo = FileVersionInfo.GetVersionInfo("EzConfig.exe")
             lblEzCfgVer.Text = "EzConfig: " & fvi.FileMajorPart & "." & fvi.FileMinorPart & "." & fvi.FileBuildPart
         Catch ex As Exception
         End Try
