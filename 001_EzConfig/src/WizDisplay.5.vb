@@ -277,6 +277,35 @@ Partial Public Class WizDisplay
         NeedPreview = False
     End Sub
 
+    ''' <summary>
+    ''' Accepts the zoomed gauge's bands into the EDM's limits and colours and back into the gauge
+    ''' that was double-clicked. Limits are stored in tenths for a one-decimal gauge.
+    ''' </summary>
+    Private Sub Unzoom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Unzoom.Click
+        Try
+            If EDM.Cfg.Turbine_EDM Then TurbineArray.BringToFront() Else GaugeArray.BringToFront()
+            EnableNavigation(True)
+            Dim g As DisplayCfgData = EDM.GetGauge(CType(LastCtlUsed.Tag And 31, Byte)).DispCfg
+            Dim cnt As Integer = Gauge.Scales(0).Bands.Count
+            Dim places As Integer = IIf(g.dp_loc And GaugeMode.gmDecimalOne, 10, 1)
+            With EDM.Limits(g.limit_idx)
+                .RangeCnt = cnt + 1
+                For i As Integer = 0 To cnt - 1
+                    .RangeData(i) = Gauge.Scales(0).Bands(i).StartValue * places
+                    g.colors(i) = CByte(ColorNoLookup(Gauge.Scales(0).Bands(i).BackColor))
+                Next
+                .RangeData(cnt) = Gauge.Scales(0).Bands(cnt - 1).StopValue * places
+            End With
+            ConfigureGauge(LastCtlUsed, g, EDM.Limits(g.limit_idx))
+            If GaugeChanged Then
+                EDM.DisplayChanged = True
+                Status = "Gauge changes accepted"
+            End If
+        Catch ex As Exception
+            DbgOut(ex.ToString)
+        End Try
+    End Sub
+
     Private Sub GaugeMin_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GaugeMin.ValueChanged
         ' Rounding runs before the m_LoadingData check, so values changed by another handler are
         ' also snapped to their step. Assigning the already rounded value does not change it, so

@@ -434,6 +434,37 @@ Exit_Path:
         End Try
     End Sub
 
+    'One linear gauge from its display configuration and limits: RangeCnt limits bound RangeCnt - 1 bands
+    Public Sub ConfigureGauge(ByVal ctl As GMS.Instruments.LGauge.LGauge, ByVal g As DisplayCfgData, ByVal l As LimitData)
+        Dim places As Integer = 1
+        Dim loading As Boolean = m_LoadingData
+        Dim i As Integer
+        Try
+            ' A one-decimal gauge holds its limits in tenths.
+            If g.dp_loc And GaugeMode.gmDecimalOne Then places = 10
+            SetBandCnt(ctl, l.RangeCnt - 1)
+            For i = 0 To l.RangeCnt - 2
+                ctl.Scales(0).Bands(i).StartValue = l(i) / places
+                ctl.Scales(0).Bands(i).StopValue = l(i + 1) / places
+                ctl.Scales(0).Bands(i).BackColor = ColorLookup(g.colors(i))
+            Next
+            ctl.Scales(0).MinValue = l(0) / places
+            ctl.Scales(0).MaxValue = l(l.RangeCnt - 1) / places
+            ctl.Text = GetUnits(g.data_idx)
+            If g.label IsNot Nothing Then ctl.Captions(0).Text = GetFuelLabel(g)
+            ' Loading data, so SmoothScale shows no scale change message.
+            m_LoadingData = True
+            SmoothScale(ctl, g)
+            For i = 0 To ctl.Scales(0).Ticks.Count - 1
+                ctl.Scales(0).Ticks(i).StartValue = ctl.Scales(0).MinValue
+                ctl.Scales(0).Ticks(i).StopValue = ctl.Scales(0).MaxValue
+            Next
+        Catch ex As Exception
+            DbgOut(ex.ToString)
+        End Try
+        m_LoadingData = loading
+    End Sub
+
     Private Sub OutputScaleChangedMsg(ByVal gauge_name As String)
         Dim infoData As ScaleChangeInfo
 

@@ -588,6 +588,87 @@ Partial Public Class WizDisplay
         RefreshRPM()
     End Sub
 
+    Private Sub LoadRPMDefaults()
+        Try
+            LoadDialDefaults(9, RPMBandCnt, RPMMax, RPMHiAlarm, RPMBand1, RPMBand2, RPMBand3, RPMBand4, RPMBand5)
+        Catch ex As Exception
+            Globals.DbgOut(ex.ToString)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Loads the default limits and colours of the dial at display index disp_idx into its zoom
+    ''' editors, in the order that keeps each value inside the editors' ranges.
+    ''' </summary>
+    Private Sub LoadDialDefaults(ByVal disp_idx As Byte, ByVal cnt As NumericUpDown, ByVal max As NumericUpDown, ByVal hi As NumericUpDown, ByVal ParamArray bands() As WizardPanel.LimitCtl)
+        Dim g As Gauge = Globals.EDM.GetGauge(disp_idx)
+        Globals.EDM.LoadGaugeDefaults(g.DispCfg.limit_idx)
+        g = Globals.EDM.GetGauge(disp_idx)
+        Dim l As LimitData = Globals.EDM.Limits(g.DispCfg.limit_idx)
+        Dim places As Integer = IIf(g.DispCfg.dp_loc And GaugeMode.gmDecimalOne, 10, 1)
+        max.Value = l(l.RangeCnt - 1) / places
+        hi.Value = l(l.RangeCnt - 2) / places
+        cnt.Value = l.RangeCnt - 1
+        For i As Integer = 0 To l.RangeCnt - 2
+            bands(i).ColorValue = Globals.ColorLookup(g.DispCfg.colors(i))
+            bands(i).Value = l(i) / places
+        Next
+        Globals.DbgOut(g.Label & " gauge defaults loaded")
+    End Sub
+
+    ''' <summary>
+    ''' Accepts the RPM zoom edits into the RPM dial and the EDM's limits and colours, as
+    ''' MapUnzoom_Click does for MAP.
+    ''' </summary>
+    Private Sub RPMUnzoom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RPMUnzoom.Click
+        If Not Initialized Then Exit Sub
+        Try
+            Dim cnt As Integer = RPMGauge.Scales(0).Annulars.Count
+            RPMZoom.SendToBack()
+            GaugeArray.BringToFront()
+            EnableNavigation(True)
+            Dim g As DisplayCfgData = Globals.EDM.GetGauge(9).DispCfg
+            With Globals.EDM.Limits(g.limit_idx)
+                .RangeCnt = cnt + 1
+                For i As Integer = 0 To cnt - 1
+                    .RangeData(i) = RPMGauge.Scales(0).Annulars(i).StartValue
+                    g.colors(i) = CByte(Globals.ColorNoLookup(RPMGauge.Scales(0).Annulars(i).BackColor))
+                Next
+                .RangeData(cnt) = RPMGauge.Scales(0).Annulars(cnt - 1).StopValue
+            End With
+            ConfigureRPMGauge(g, Globals.EDM.Limits(g.limit_idx))
+            AdjustAGaugeTics(RPM, g)
+            If GaugeChanged Then
+                Globals.EDM.DisplayChanged = True
+                Status = "RPM gauge changes accepted"
+            End If
+        Catch ex As Exception
+            Globals.DbgOut(ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub ConfigureRPMGauge(ByVal dcfg As DisplayCfgData, ByVal lmt As LimitData)
+        ConfigureAGauge(RPM, dcfg, lmt)
+    End Sub
+
+    ''' <summary>
+    ''' A dial's scale, annulars, needle and caption from its display configuration and limits:
+    ''' RangeCnt limits bound RangeCnt - 1 annulars.
+    ''' </summary>
+    Private Sub ConfigureAGauge(ByVal ctl As AGauge.AGauge, ByVal g As DisplayCfgData, ByVal l As LimitData)
+        Dim places As Integer = IIf(g.dp_loc And GaugeMode.gmDecimalOne, 10, 1)
+        ctl.Scales(0).MinValue = l(0) / places
+        ctl.Scales(0).MaxValue = l(l.RangeCnt - 1) / places
+        SetAnnularsCnt(ctl, l.RangeCnt - 1)
+        For i As Integer = 0 To l.RangeCnt - 2
+            ctl.Scales(0).Annulars(i).StartValue = l(i) / places
+            ctl.Scales(0).Annulars(i).StopValue = l(i + 1) / places
+            ctl.Scales(0).Annulars(i).BackColor = Globals.ColorLookup(g.colors(i))
+        Next
+        ctl.Scales(0).Needles(0).Value = ctl.Scales(0).MinValue
+        If g.label IsNot Nothing Then ctl.Captions(0).Text = g.label
+    End Sub
+
 #End Region
 
 #End Region

@@ -19,7 +19,7 @@ Partial Public Class WizDisplay
     ''' applies only when the band count differs, so re-checking the current preset keeps
     ''' hand-edited bands. Band 1 keeps its start value.
     ''' </summary>
-    Private Sub RPMRB_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RPMRB_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RPMRG.CheckedChanged, RPMRYG.CheckedChanged, RPMRGRG.CheckedChanged, RPMRYGRG.CheckedChanged
         If RPMRG.Checked And RPMBandCnt.Value <> 2 Then
             RPMBandCnt.Value = 2
             RPMBand1.ColorValue = Color.Lime
@@ -268,6 +268,26 @@ Partial Public Class WizDisplay
                 EDM.DisplayChanged = True
                 Status = "MAP gauge changes accepted"
             End If
+        Catch ex As Exception
+            DbgOut(ex.ToString)
+        End Try
+    End Sub
+
+    Private Sub ConfigureMAPGauge(ByVal dcfg As DisplayCfgData, ByVal lmt As LimitData)
+        ConfigureAGauge(MAP, dcfg, lmt)
+    End Sub
+
+    ''' <summary>
+    ''' Loads the MAP gauge defaults into the MAP zoom as btnDefaultRPM_Click does for RPM.
+    ''' </summary>
+    Private Sub btnMAPDefaults_Click(ByVal sender As System.Object, _
+            ByVal e As System.EventArgs) Handles btnMAPDefaults.Click
+
+        Try
+            LoadDialDefaults(10, MapBandCnt, MapMax, MapHiAlarm, MAPBand1, MAPBand2, MAPBand3, MAPBand4, MAPBand5)
+            RefreshMAP()
+            LoadDialDefaults(10, MapBandCnt, MapMax, MapHiAlarm, MAPBand1, MAPBand2, MAPBand3, MAPBand4, MAPBand5)
+            RefreshMAP()
         Catch ex As Exception
             DbgOut(ex.ToString)
         End Try

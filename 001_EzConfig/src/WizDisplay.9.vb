@@ -13,6 +13,43 @@ Partial Public Class WizDisplay
         TELVERIA_BLUE = 197          ' Dark blue
     End Enum
 
+    ''' <summary>
+    ''' Gauge indexes as the gauges' Tags hold them: the array gauges 0 to 8, the EGT and CHT scales
+    ''' 12 and 13 (their display indexes), and the turbine gauges from 32 (display index + 32).
+    ''' </summary>
+    Public Enum GaugeIX
+        TANK1 = 0
+        TANK2
+        TANK3
+        TANK4
+        CMB
+        CDV
+        DISCRETES
+        TAKEOFF_CFG
+        ALARM_CFG
+        EGT = 12
+        CHT
+        TRIP_TOTAL0 = 32
+        TRIP_TOTAL1
+        TRIP_TOTAL2
+        TRIP_TOTAL3
+        TRIP_TOTAL4
+        TRIP_TOTAL5
+        TRIP_TOTAL6
+        TRIP_TOTAL7
+        TRIP_TOTAL8
+        TRIP_TOTAL9
+        TRIP_TOTAL10
+        TRIP_TOTAL11
+    End Enum
+
+    ''' <summary>
+    ''' Bits of DisplayCfgData.dp_loc: one decimal place, with the limits held in tenths.
+    ''' </summary>
+    Public Enum GaugeMode
+        gmDecimalOne = DP_Flags.DP_BIT
+    End Enum
+
     Private Sub MapBandCnt_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MapBandCnt.ValueChanged
         ' Before the page is initialised, changes made while loading the controls must not push
         ' values between bands or mark the gauge changed.
