@@ -868,15 +868,16 @@ Partial Public Class WizDisplay
         Me.Label31.ForeColor = System.Drawing.Color.White
         Me.Label31.Location = New System.Drawing.Point(336, 8)
         Me.Label31.Name = "Label31"
-        Me.Label31.Size = New System.Drawing.Size(192, 16)
+        Me.Label31.Size = New System.Drawing.Size(192, 30)
         Me.Label31.TabIndex = 37
-        Me.Label31.Text = "Select a gauge, then click a position"
+        Me.Label31.Text = "Select a gauge, then click the position to show it in"
         '
         'lbGauges
         '
-        Me.lbGauges.Location = New System.Drawing.Point(336, 26)
+        Me.lbGauges.BackColor = System.Drawing.SystemColors.Window
+        Me.lbGauges.Location = New System.Drawing.Point(336, 40)
         Me.lbGauges.Name = "lbGauges"
-        Me.lbGauges.Size = New System.Drawing.Size(192, 238)
+        Me.lbGauges.Size = New System.Drawing.Size(192, 225)
         Me.lbGauges.TabIndex = 38
         '
         'btnDefaults
@@ -1109,15 +1110,16 @@ Partial Public Class WizDisplay
         Me.Label32.ForeColor = System.Drawing.Color.White
         Me.Label32.Location = New System.Drawing.Point(336, 8)
         Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(192, 16)
+        Me.Label32.Size = New System.Drawing.Size(192, 30)
         Me.Label32.TabIndex = 24
-        Me.Label32.Text = "Select a gauge, then click a position"
+        Me.Label32.Text = "Select a gauge, then click the position to show it in"
         '
         'lbTGauges
         '
-        Me.lbTGauges.Location = New System.Drawing.Point(336, 26)
+        Me.lbTGauges.BackColor = System.Drawing.SystemColors.Window
+        Me.lbTGauges.Location = New System.Drawing.Point(336, 40)
         Me.lbTGauges.Name = "lbTGauges"
-        Me.lbTGauges.Size = New System.Drawing.Size(192, 212)
+        Me.lbTGauges.Size = New System.Drawing.Size(192, 199)
         Me.lbTGauges.TabIndex = 25
         '
         'lblOATGauge
@@ -1189,7 +1191,6 @@ Partial Public Class WizDisplay
         Me.BandCnt.Name = "BandCnt"
         Me.BandCnt.Size = New System.Drawing.Size(48, 20)
         Me.BandCnt.TabIndex = 1
-        Me.BandCnt.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'lbl1
         '
@@ -1282,7 +1283,6 @@ Partial Public Class WizDisplay
         Me.GaugeMax.Name = "GaugeMax"
         Me.GaugeMax.Size = New System.Drawing.Size(72, 20)
         Me.GaugeMax.TabIndex = 4
-        Me.GaugeMax.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'lblHighAlarm
         '
@@ -1300,7 +1300,6 @@ Partial Public Class WizDisplay
         Me.HighAlarm.Name = "HighAlarm"
         Me.HighAlarm.Size = New System.Drawing.Size(72, 20)
         Me.HighAlarm.TabIndex = 6
-        Me.HighAlarm.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'lblLowAlarm
         '
@@ -1318,7 +1317,6 @@ Partial Public Class WizDisplay
         Me.LowAlarm.Name = "LowAlarm"
         Me.LowAlarm.Size = New System.Drawing.Size(72, 20)
         Me.LowAlarm.TabIndex = 8
-        Me.LowAlarm.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label2
         '
@@ -1336,7 +1334,6 @@ Partial Public Class WizDisplay
         Me.GaugeMin.Name = "GaugeMin"
         Me.GaugeMin.Size = New System.Drawing.Size(72, 20)
         Me.GaugeMin.TabIndex = 10
-        Me.GaugeMin.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'OATPanel
         '
@@ -1565,7 +1562,6 @@ Partial Public Class WizDisplay
         Me.RPMBandCnt.Name = "RPMBandCnt"
         Me.RPMBandCnt.Size = New System.Drawing.Size(48, 20)
         Me.RPMBandCnt.TabIndex = 1
-        Me.RPMBandCnt.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'lblRPMBand1
         '
@@ -1674,7 +1670,6 @@ Partial Public Class WizDisplay
         Me.RPMMax.Name = "RPMMax"
         Me.RPMMax.Size = New System.Drawing.Size(80, 20)
         Me.RPMMax.TabIndex = 4
-        Me.RPMMax.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label6
         '
@@ -1693,7 +1688,6 @@ Partial Public Class WizDisplay
         Me.RPMHiAlarm.Name = "RPMHiAlarm"
         Me.RPMHiAlarm.Size = New System.Drawing.Size(80, 20)
         Me.RPMHiAlarm.TabIndex = 6
-        Me.RPMHiAlarm.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'btnPreviewRPM
         '
@@ -1774,7 +1768,6 @@ Partial Public Class WizDisplay
         Me.MapBandCnt.Name = "MapBandCnt"
         Me.MapBandCnt.Size = New System.Drawing.Size(48, 20)
         Me.MapBandCnt.TabIndex = 1
-        Me.MapBandCnt.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label36
         '
@@ -1889,7 +1882,6 @@ Partial Public Class WizDisplay
         Me.MapMax.Name = "MapMax"
         Me.MapMax.Size = New System.Drawing.Size(80, 20)
         Me.MapMax.TabIndex = 3
-        Me.MapMax.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'lblHiMapAlarm
         '
@@ -1909,7 +1901,6 @@ Partial Public Class WizDisplay
         Me.MapHiAlarm.Name = "MapHiAlarm"
         Me.MapHiAlarm.Size = New System.Drawing.Size(80, 20)
         Me.MapHiAlarm.TabIndex = 5
-        Me.MapHiAlarm.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'lblMapLoAlarm
         '
@@ -1929,7 +1920,6 @@ Partial Public Class WizDisplay
         Me.MapLoAlarm.Name = "MapLoAlarm"
         Me.MapLoAlarm.Size = New System.Drawing.Size(80, 20)
         Me.MapLoAlarm.TabIndex = 7
-        Me.MapLoAlarm.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'lblMapMin
         '
@@ -1949,7 +1939,6 @@ Partial Public Class WizDisplay
         Me.MapMin.Name = "MapMin"
         Me.MapMin.Size = New System.Drawing.Size(80, 20)
         Me.MapMin.TabIndex = 9
-        Me.MapMin.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'btnPreviewMAP
         '
