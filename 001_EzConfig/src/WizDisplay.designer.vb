@@ -540,27 +540,27 @@ Partial Public Class WizDisplay
         '
         'EGTScale
         '
-        Me.EGTScale.Location = New System.Drawing.Point(232, 4)
+        Me.EGTScale.Location = New System.Drawing.Point(232, 2)
         Me.EGTScale.Name = "EGTScale"
-        Me.EGTScale.Size = New System.Drawing.Size(96, 36)
+        Me.EGTScale.Size = New System.Drawing.Size(96, 32)
         Me.EGTScale.TabIndex = 2
         Me.EGTScale.Tag = CType(GaugeIX.EGT, Integer)
         '
         'lblEGTMin
         '
         Me.lblEGTMin.ForeColor = System.Drawing.Color.White
-        Me.lblEGTMin.Location = New System.Drawing.Point(232, 40)
+        Me.lblEGTMin.Location = New System.Drawing.Point(232, 34)
         Me.lblEGTMin.Name = "lblEGTMin"
-        Me.lblEGTMin.Size = New System.Drawing.Size(44, 13)
+        Me.lblEGTMin.Size = New System.Drawing.Size(44, 16)
         Me.lblEGTMin.TabIndex = 3
         Me.lblEGTMin.Text = "0"
         '
         'lblEGTRedline
         '
         Me.lblEGTRedline.ForeColor = System.Drawing.Color.White
-        Me.lblEGTRedline.Location = New System.Drawing.Point(284, 40)
+        Me.lblEGTRedline.Location = New System.Drawing.Point(284, 34)
         Me.lblEGTRedline.Name = "lblEGTRedline"
-        Me.lblEGTRedline.Size = New System.Drawing.Size(44, 13)
+        Me.lblEGTRedline.Size = New System.Drawing.Size(44, 16)
         Me.lblEGTRedline.TabIndex = 4
         Me.lblEGTRedline.Text = "0"
         Me.lblEGTRedline.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -568,27 +568,27 @@ Partial Public Class WizDisplay
         'lblTIT
         '
         Me.lblTIT.ForeColor = System.Drawing.Color.White
-        Me.lblTIT.Location = New System.Drawing.Point(232, 53)
+        Me.lblTIT.Location = New System.Drawing.Point(232, 50)
         Me.lblTIT.Name = "lblTIT"
-        Me.lblTIT.Size = New System.Drawing.Size(96, 13)
+        Me.lblTIT.Size = New System.Drawing.Size(96, 16)
         Me.lblTIT.TabIndex = 5
         Me.lblTIT.Text = "TIT"
         Me.lblTIT.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'CHTScale
         '
-        Me.CHTScale.Location = New System.Drawing.Point(232, 68)
+        Me.CHTScale.Location = New System.Drawing.Point(232, 66)
         Me.CHTScale.Name = "CHTScale"
-        Me.CHTScale.Size = New System.Drawing.Size(96, 36)
+        Me.CHTScale.Size = New System.Drawing.Size(96, 32)
         Me.CHTScale.TabIndex = 6
         Me.CHTScale.Tag = CType(GaugeIX.CHT, Integer)
         '
         'lblCHTRedline
         '
         Me.lblCHTRedline.ForeColor = System.Drawing.Color.White
-        Me.lblCHTRedline.Location = New System.Drawing.Point(284, 104)
+        Me.lblCHTRedline.Location = New System.Drawing.Point(284, 98)
         Me.lblCHTRedline.Name = "lblCHTRedline"
-        Me.lblCHTRedline.Size = New System.Drawing.Size(44, 13)
+        Me.lblCHTRedline.Size = New System.Drawing.Size(44, 16)
         Me.lblCHTRedline.TabIndex = 7
         Me.lblCHTRedline.Text = "0"
         Me.lblCHTRedline.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -596,9 +596,9 @@ Partial Public Class WizDisplay
         'lblOAT
         '
         Me.lblOAT.ForeColor = System.Drawing.Color.White
-        Me.lblOAT.Location = New System.Drawing.Point(8, 112)
+        Me.lblOAT.Location = New System.Drawing.Point(8, 110)
         Me.lblOAT.Name = "lblOAT"
-        Me.lblOAT.Size = New System.Drawing.Size(104, 13)
+        Me.lblOAT.Size = New System.Drawing.Size(104, 16)
         Me.lblOAT.TabIndex = 8
         Me.lblOAT.Text = "OAT"
         '
@@ -606,16 +606,16 @@ Partial Public Class WizDisplay
         '
         Me.Gauge0.Location = New System.Drawing.Point(8, 128)
         Me.Gauge0.Name = "Gauge0"
-        Me.Gauge0.Size = New System.Drawing.Size(104, 40)
+        Me.Gauge0.Size = New System.Drawing.Size(104, 38)
         Me.Gauge0.TabIndex = 9
         Me.Gauge0.Tag = CType(GaugeIX.TANK1, Integer)
         '
         'Value0
         '
         Me.Value0.ForeColor = System.Drawing.Color.White
-        Me.Value0.Location = New System.Drawing.Point(72, 168)
+        Me.Value0.Location = New System.Drawing.Point(72, 166)
         Me.Value0.Name = "Value0"
-        Me.Value0.Size = New System.Drawing.Size(40, 13)
+        Me.Value0.Size = New System.Drawing.Size(40, 16)
         Me.Value0.TabIndex = 10
         Me.Value0.Text = "000"
         Me.Value0.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -626,7 +626,7 @@ Partial Public Class WizDisplay
         Me.NoGauge0.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.NoGauge0.Location = New System.Drawing.Point(8, 128)
         Me.NoGauge0.Name = "NoGauge0"
-        Me.NoGauge0.Size = New System.Drawing.Size(104, 40)
+        Me.NoGauge0.Size = New System.Drawing.Size(104, 38)
         Me.NoGauge0.TabIndex = 11
         Me.NoGauge0.Tag = 0
         '
@@ -634,16 +634,16 @@ Partial Public Class WizDisplay
         '
         Me.Gauge1.Location = New System.Drawing.Point(116, 128)
         Me.Gauge1.Name = "Gauge1"
-        Me.Gauge1.Size = New System.Drawing.Size(104, 40)
+        Me.Gauge1.Size = New System.Drawing.Size(104, 38)
         Me.Gauge1.TabIndex = 12
         Me.Gauge1.Tag = CType(GaugeIX.TANK2, Integer)
         '
         'Value1
         '
         Me.Value1.ForeColor = System.Drawing.Color.White
-        Me.Value1.Location = New System.Drawing.Point(180, 168)
+        Me.Value1.Location = New System.Drawing.Point(180, 166)
         Me.Value1.Name = "Value1"
-        Me.Value1.Size = New System.Drawing.Size(40, 13)
+        Me.Value1.Size = New System.Drawing.Size(40, 16)
         Me.Value1.TabIndex = 13
         Me.Value1.Text = "000"
         Me.Value1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -654,7 +654,7 @@ Partial Public Class WizDisplay
         Me.NoGauge1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.NoGauge1.Location = New System.Drawing.Point(116, 128)
         Me.NoGauge1.Name = "NoGauge1"
-        Me.NoGauge1.Size = New System.Drawing.Size(104, 40)
+        Me.NoGauge1.Size = New System.Drawing.Size(104, 38)
         Me.NoGauge1.TabIndex = 14
         Me.NoGauge1.Tag = 1
         '
@@ -662,16 +662,16 @@ Partial Public Class WizDisplay
         '
         Me.Gauge2.Location = New System.Drawing.Point(224, 128)
         Me.Gauge2.Name = "Gauge2"
-        Me.Gauge2.Size = New System.Drawing.Size(104, 40)
+        Me.Gauge2.Size = New System.Drawing.Size(104, 38)
         Me.Gauge2.TabIndex = 15
         Me.Gauge2.Tag = CType(GaugeIX.TANK3, Integer)
         '
         'Value2
         '
         Me.Value2.ForeColor = System.Drawing.Color.White
-        Me.Value2.Location = New System.Drawing.Point(288, 168)
+        Me.Value2.Location = New System.Drawing.Point(288, 166)
         Me.Value2.Name = "Value2"
-        Me.Value2.Size = New System.Drawing.Size(40, 13)
+        Me.Value2.Size = New System.Drawing.Size(40, 16)
         Me.Value2.TabIndex = 16
         Me.Value2.Text = "000"
         Me.Value2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -682,7 +682,7 @@ Partial Public Class WizDisplay
         Me.NoGauge2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.NoGauge2.Location = New System.Drawing.Point(224, 128)
         Me.NoGauge2.Name = "NoGauge2"
-        Me.NoGauge2.Size = New System.Drawing.Size(104, 40)
+        Me.NoGauge2.Size = New System.Drawing.Size(104, 38)
         Me.NoGauge2.TabIndex = 17
         Me.NoGauge2.Tag = 2
         '
@@ -690,16 +690,16 @@ Partial Public Class WizDisplay
         '
         Me.Gauge3.Location = New System.Drawing.Point(8, 186)
         Me.Gauge3.Name = "Gauge3"
-        Me.Gauge3.Size = New System.Drawing.Size(104, 40)
+        Me.Gauge3.Size = New System.Drawing.Size(104, 38)
         Me.Gauge3.TabIndex = 18
         Me.Gauge3.Tag = CType(GaugeIX.TANK4, Integer)
         '
         'Value3
         '
         Me.Value3.ForeColor = System.Drawing.Color.White
-        Me.Value3.Location = New System.Drawing.Point(72, 226)
+        Me.Value3.Location = New System.Drawing.Point(72, 224)
         Me.Value3.Name = "Value3"
-        Me.Value3.Size = New System.Drawing.Size(40, 13)
+        Me.Value3.Size = New System.Drawing.Size(40, 16)
         Me.Value3.TabIndex = 19
         Me.Value3.Text = "000"
         Me.Value3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -710,7 +710,7 @@ Partial Public Class WizDisplay
         Me.NoGauge3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.NoGauge3.Location = New System.Drawing.Point(8, 186)
         Me.NoGauge3.Name = "NoGauge3"
-        Me.NoGauge3.Size = New System.Drawing.Size(104, 40)
+        Me.NoGauge3.Size = New System.Drawing.Size(104, 38)
         Me.NoGauge3.TabIndex = 20
         Me.NoGauge3.Tag = 3
         '
@@ -718,16 +718,16 @@ Partial Public Class WizDisplay
         '
         Me.Gauge4.Location = New System.Drawing.Point(116, 186)
         Me.Gauge4.Name = "Gauge4"
-        Me.Gauge4.Size = New System.Drawing.Size(104, 40)
+        Me.Gauge4.Size = New System.Drawing.Size(104, 38)
         Me.Gauge4.TabIndex = 21
         Me.Gauge4.Tag = CType(GaugeIX.CMB, Integer)
         '
         'Value4
         '
         Me.Value4.ForeColor = System.Drawing.Color.White
-        Me.Value4.Location = New System.Drawing.Point(180, 226)
+        Me.Value4.Location = New System.Drawing.Point(180, 224)
         Me.Value4.Name = "Value4"
-        Me.Value4.Size = New System.Drawing.Size(40, 13)
+        Me.Value4.Size = New System.Drawing.Size(40, 16)
         Me.Value4.TabIndex = 22
         Me.Value4.Text = "000"
         Me.Value4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -738,7 +738,7 @@ Partial Public Class WizDisplay
         Me.NoGauge4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.NoGauge4.Location = New System.Drawing.Point(116, 186)
         Me.NoGauge4.Name = "NoGauge4"
-        Me.NoGauge4.Size = New System.Drawing.Size(104, 40)
+        Me.NoGauge4.Size = New System.Drawing.Size(104, 38)
         Me.NoGauge4.TabIndex = 23
         Me.NoGauge4.Tag = 4
         '
@@ -746,16 +746,16 @@ Partial Public Class WizDisplay
         '
         Me.Gauge5.Location = New System.Drawing.Point(224, 186)
         Me.Gauge5.Name = "Gauge5"
-        Me.Gauge5.Size = New System.Drawing.Size(104, 40)
+        Me.Gauge5.Size = New System.Drawing.Size(104, 38)
         Me.Gauge5.TabIndex = 24
         Me.Gauge5.Tag = CType(GaugeIX.CDV, Integer)
         '
         'Value5
         '
         Me.Value5.ForeColor = System.Drawing.Color.White
-        Me.Value5.Location = New System.Drawing.Point(288, 226)
+        Me.Value5.Location = New System.Drawing.Point(288, 224)
         Me.Value5.Name = "Value5"
-        Me.Value5.Size = New System.Drawing.Size(40, 13)
+        Me.Value5.Size = New System.Drawing.Size(40, 16)
         Me.Value5.TabIndex = 25
         Me.Value5.Text = "000"
         Me.Value5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -766,7 +766,7 @@ Partial Public Class WizDisplay
         Me.NoGauge5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.NoGauge5.Location = New System.Drawing.Point(224, 186)
         Me.NoGauge5.Name = "NoGauge5"
-        Me.NoGauge5.Size = New System.Drawing.Size(104, 40)
+        Me.NoGauge5.Size = New System.Drawing.Size(104, 38)
         Me.NoGauge5.TabIndex = 26
         Me.NoGauge5.Tag = 5
         '
@@ -774,16 +774,16 @@ Partial Public Class WizDisplay
         '
         Me.Gauge6.Location = New System.Drawing.Point(8, 244)
         Me.Gauge6.Name = "Gauge6"
-        Me.Gauge6.Size = New System.Drawing.Size(104, 40)
+        Me.Gauge6.Size = New System.Drawing.Size(104, 38)
         Me.Gauge6.TabIndex = 27
         Me.Gauge6.Tag = CType(GaugeIX.DISCRETES, Integer)
         '
         'Value6
         '
         Me.Value6.ForeColor = System.Drawing.Color.White
-        Me.Value6.Location = New System.Drawing.Point(72, 284)
+        Me.Value6.Location = New System.Drawing.Point(72, 282)
         Me.Value6.Name = "Value6"
-        Me.Value6.Size = New System.Drawing.Size(40, 13)
+        Me.Value6.Size = New System.Drawing.Size(40, 16)
         Me.Value6.TabIndex = 28
         Me.Value6.Text = "000"
         Me.Value6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -794,7 +794,7 @@ Partial Public Class WizDisplay
         Me.NoGauge6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.NoGauge6.Location = New System.Drawing.Point(8, 244)
         Me.NoGauge6.Name = "NoGauge6"
-        Me.NoGauge6.Size = New System.Drawing.Size(104, 40)
+        Me.NoGauge6.Size = New System.Drawing.Size(104, 38)
         Me.NoGauge6.TabIndex = 29
         Me.NoGauge6.Tag = 6
         '
@@ -802,16 +802,16 @@ Partial Public Class WizDisplay
         '
         Me.Gauge7.Location = New System.Drawing.Point(116, 244)
         Me.Gauge7.Name = "Gauge7"
-        Me.Gauge7.Size = New System.Drawing.Size(104, 40)
+        Me.Gauge7.Size = New System.Drawing.Size(104, 38)
         Me.Gauge7.TabIndex = 30
         Me.Gauge7.Tag = CType(GaugeIX.TAKEOFF_CFG, Integer)
         '
         'Value7
         '
         Me.Value7.ForeColor = System.Drawing.Color.White
-        Me.Value7.Location = New System.Drawing.Point(180, 284)
+        Me.Value7.Location = New System.Drawing.Point(180, 282)
         Me.Value7.Name = "Value7"
-        Me.Value7.Size = New System.Drawing.Size(40, 13)
+        Me.Value7.Size = New System.Drawing.Size(40, 16)
         Me.Value7.TabIndex = 31
         Me.Value7.Text = "000"
         Me.Value7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -822,7 +822,7 @@ Partial Public Class WizDisplay
         Me.NoGauge7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.NoGauge7.Location = New System.Drawing.Point(116, 244)
         Me.NoGauge7.Name = "NoGauge7"
-        Me.NoGauge7.Size = New System.Drawing.Size(104, 40)
+        Me.NoGauge7.Size = New System.Drawing.Size(104, 38)
         Me.NoGauge7.TabIndex = 32
         Me.NoGauge7.Tag = 7
         '
@@ -830,16 +830,16 @@ Partial Public Class WizDisplay
         '
         Me.Gauge8.Location = New System.Drawing.Point(224, 244)
         Me.Gauge8.Name = "Gauge8"
-        Me.Gauge8.Size = New System.Drawing.Size(104, 40)
+        Me.Gauge8.Size = New System.Drawing.Size(104, 38)
         Me.Gauge8.TabIndex = 33
         Me.Gauge8.Tag = CType(GaugeIX.ALARM_CFG, Integer)
         '
         'Value8
         '
         Me.Value8.ForeColor = System.Drawing.Color.White
-        Me.Value8.Location = New System.Drawing.Point(288, 284)
+        Me.Value8.Location = New System.Drawing.Point(288, 282)
         Me.Value8.Name = "Value8"
-        Me.Value8.Size = New System.Drawing.Size(40, 13)
+        Me.Value8.Size = New System.Drawing.Size(40, 16)
         Me.Value8.TabIndex = 34
         Me.Value8.Text = "000"
         Me.Value8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -850,16 +850,16 @@ Partial Public Class WizDisplay
         Me.NoGauge8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.NoGauge8.Location = New System.Drawing.Point(224, 244)
         Me.NoGauge8.Name = "NoGauge8"
-        Me.NoGauge8.Size = New System.Drawing.Size(104, 40)
+        Me.NoGauge8.Size = New System.Drawing.Size(104, 38)
         Me.NoGauge8.TabIndex = 35
         Me.NoGauge8.Tag = 8
         '
         'lblFuelQty
         '
         Me.lblFuelQty.ForeColor = System.Drawing.Color.White
-        Me.lblFuelQty.Location = New System.Drawing.Point(116, 230)
+        Me.lblFuelQty.Location = New System.Drawing.Point(116, 228)
         Me.lblFuelQty.Name = "lblFuelQty"
-        Me.lblFuelQty.Size = New System.Drawing.Size(60, 13)
+        Me.lblFuelQty.Size = New System.Drawing.Size(60, 16)
         Me.lblFuelQty.TabIndex = 36
         Me.lblFuelQty.Text = "FUEL QTY"
         '
@@ -893,16 +893,16 @@ Partial Public Class WizDisplay
         '
         Me.TG00.Location = New System.Drawing.Point(8, 4)
         Me.TG00.Name = "TG00"
-        Me.TG00.Size = New System.Drawing.Size(104, 56)
+        Me.TG00.Size = New System.Drawing.Size(104, 54)
         Me.TG00.TabIndex = 0
         Me.TG00.Tag = CType(GaugeIX.TRIP_TOTAL0, Integer)
         '
         'TG00Val
         '
         Me.TG00Val.ForeColor = System.Drawing.Color.White
-        Me.TG00Val.Location = New System.Drawing.Point(72, 60)
+        Me.TG00Val.Location = New System.Drawing.Point(72, 58)
         Me.TG00Val.Name = "TG00Val"
-        Me.TG00Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG00Val.Size = New System.Drawing.Size(40, 16)
         Me.TG00Val.TabIndex = 1
         Me.TG00Val.Text = "000"
         Me.TG00Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -911,16 +911,16 @@ Partial Public Class WizDisplay
         '
         Me.TG01.Location = New System.Drawing.Point(116, 4)
         Me.TG01.Name = "TG01"
-        Me.TG01.Size = New System.Drawing.Size(104, 56)
+        Me.TG01.Size = New System.Drawing.Size(104, 54)
         Me.TG01.TabIndex = 2
         Me.TG01.Tag = CType(GaugeIX.TRIP_TOTAL1, Integer)
         '
         'TG01Val
         '
         Me.TG01Val.ForeColor = System.Drawing.Color.White
-        Me.TG01Val.Location = New System.Drawing.Point(180, 60)
+        Me.TG01Val.Location = New System.Drawing.Point(180, 58)
         Me.TG01Val.Name = "TG01Val"
-        Me.TG01Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG01Val.Size = New System.Drawing.Size(40, 16)
         Me.TG01Val.TabIndex = 3
         Me.TG01Val.Text = "000"
         Me.TG01Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -929,16 +929,16 @@ Partial Public Class WizDisplay
         '
         Me.TG02.Location = New System.Drawing.Point(224, 4)
         Me.TG02.Name = "TG02"
-        Me.TG02.Size = New System.Drawing.Size(104, 56)
+        Me.TG02.Size = New System.Drawing.Size(104, 54)
         Me.TG02.TabIndex = 4
         Me.TG02.Tag = CType(GaugeIX.TRIP_TOTAL2, Integer)
         '
         'TG02Val
         '
         Me.TG02Val.ForeColor = System.Drawing.Color.White
-        Me.TG02Val.Location = New System.Drawing.Point(288, 60)
+        Me.TG02Val.Location = New System.Drawing.Point(288, 58)
         Me.TG02Val.Name = "TG02Val"
-        Me.TG02Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG02Val.Size = New System.Drawing.Size(40, 16)
         Me.TG02Val.TabIndex = 5
         Me.TG02Val.Text = "000"
         Me.TG02Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -947,16 +947,16 @@ Partial Public Class WizDisplay
         '
         Me.TG03.Location = New System.Drawing.Point(8, 78)
         Me.TG03.Name = "TG03"
-        Me.TG03.Size = New System.Drawing.Size(104, 56)
+        Me.TG03.Size = New System.Drawing.Size(104, 54)
         Me.TG03.TabIndex = 6
         Me.TG03.Tag = CType(GaugeIX.TRIP_TOTAL3, Integer)
         '
         'TG03Val
         '
         Me.TG03Val.ForeColor = System.Drawing.Color.White
-        Me.TG03Val.Location = New System.Drawing.Point(72, 134)
+        Me.TG03Val.Location = New System.Drawing.Point(72, 132)
         Me.TG03Val.Name = "TG03Val"
-        Me.TG03Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG03Val.Size = New System.Drawing.Size(40, 16)
         Me.TG03Val.TabIndex = 7
         Me.TG03Val.Text = "000"
         Me.TG03Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -965,16 +965,16 @@ Partial Public Class WizDisplay
         '
         Me.TG04.Location = New System.Drawing.Point(116, 78)
         Me.TG04.Name = "TG04"
-        Me.TG04.Size = New System.Drawing.Size(104, 56)
+        Me.TG04.Size = New System.Drawing.Size(104, 54)
         Me.TG04.TabIndex = 8
         Me.TG04.Tag = CType(GaugeIX.TRIP_TOTAL4, Integer)
         '
         'TG04Val
         '
         Me.TG04Val.ForeColor = System.Drawing.Color.White
-        Me.TG04Val.Location = New System.Drawing.Point(180, 134)
+        Me.TG04Val.Location = New System.Drawing.Point(180, 132)
         Me.TG04Val.Name = "TG04Val"
-        Me.TG04Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG04Val.Size = New System.Drawing.Size(40, 16)
         Me.TG04Val.TabIndex = 9
         Me.TG04Val.Text = "000"
         Me.TG04Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -983,16 +983,16 @@ Partial Public Class WizDisplay
         '
         Me.TG05.Location = New System.Drawing.Point(224, 78)
         Me.TG05.Name = "TG05"
-        Me.TG05.Size = New System.Drawing.Size(104, 56)
+        Me.TG05.Size = New System.Drawing.Size(104, 54)
         Me.TG05.TabIndex = 10
         Me.TG05.Tag = CType(GaugeIX.TRIP_TOTAL5, Integer)
         '
         'TG05Val
         '
         Me.TG05Val.ForeColor = System.Drawing.Color.White
-        Me.TG05Val.Location = New System.Drawing.Point(288, 134)
+        Me.TG05Val.Location = New System.Drawing.Point(288, 132)
         Me.TG05Val.Name = "TG05Val"
-        Me.TG05Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG05Val.Size = New System.Drawing.Size(40, 16)
         Me.TG05Val.TabIndex = 11
         Me.TG05Val.Text = "000"
         Me.TG05Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1001,16 +1001,16 @@ Partial Public Class WizDisplay
         '
         Me.TG06.Location = New System.Drawing.Point(8, 152)
         Me.TG06.Name = "TG06"
-        Me.TG06.Size = New System.Drawing.Size(104, 56)
+        Me.TG06.Size = New System.Drawing.Size(104, 54)
         Me.TG06.TabIndex = 12
         Me.TG06.Tag = CType(GaugeIX.TRIP_TOTAL6, Integer)
         '
         'TG06Val
         '
         Me.TG06Val.ForeColor = System.Drawing.Color.White
-        Me.TG06Val.Location = New System.Drawing.Point(72, 208)
+        Me.TG06Val.Location = New System.Drawing.Point(72, 206)
         Me.TG06Val.Name = "TG06Val"
-        Me.TG06Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG06Val.Size = New System.Drawing.Size(40, 16)
         Me.TG06Val.TabIndex = 13
         Me.TG06Val.Text = "000"
         Me.TG06Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1019,16 +1019,16 @@ Partial Public Class WizDisplay
         '
         Me.TG07.Location = New System.Drawing.Point(116, 152)
         Me.TG07.Name = "TG07"
-        Me.TG07.Size = New System.Drawing.Size(104, 56)
+        Me.TG07.Size = New System.Drawing.Size(104, 54)
         Me.TG07.TabIndex = 14
         Me.TG07.Tag = CType(GaugeIX.TRIP_TOTAL7, Integer)
         '
         'TG07Val
         '
         Me.TG07Val.ForeColor = System.Drawing.Color.White
-        Me.TG07Val.Location = New System.Drawing.Point(180, 208)
+        Me.TG07Val.Location = New System.Drawing.Point(180, 206)
         Me.TG07Val.Name = "TG07Val"
-        Me.TG07Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG07Val.Size = New System.Drawing.Size(40, 16)
         Me.TG07Val.TabIndex = 15
         Me.TG07Val.Text = "000"
         Me.TG07Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1037,16 +1037,16 @@ Partial Public Class WizDisplay
         '
         Me.TG08.Location = New System.Drawing.Point(224, 152)
         Me.TG08.Name = "TG08"
-        Me.TG08.Size = New System.Drawing.Size(104, 56)
+        Me.TG08.Size = New System.Drawing.Size(104, 54)
         Me.TG08.TabIndex = 16
         Me.TG08.Tag = CType(GaugeIX.TRIP_TOTAL8, Integer)
         '
         'TG08Val
         '
         Me.TG08Val.ForeColor = System.Drawing.Color.White
-        Me.TG08Val.Location = New System.Drawing.Point(288, 208)
+        Me.TG08Val.Location = New System.Drawing.Point(288, 206)
         Me.TG08Val.Name = "TG08Val"
-        Me.TG08Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG08Val.Size = New System.Drawing.Size(40, 16)
         Me.TG08Val.TabIndex = 17
         Me.TG08Val.Text = "000"
         Me.TG08Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1055,16 +1055,16 @@ Partial Public Class WizDisplay
         '
         Me.TG09.Location = New System.Drawing.Point(8, 226)
         Me.TG09.Name = "TG09"
-        Me.TG09.Size = New System.Drawing.Size(104, 56)
+        Me.TG09.Size = New System.Drawing.Size(104, 54)
         Me.TG09.TabIndex = 18
         Me.TG09.Tag = CType(GaugeIX.TRIP_TOTAL9, Integer)
         '
         'TG09Val
         '
         Me.TG09Val.ForeColor = System.Drawing.Color.White
-        Me.TG09Val.Location = New System.Drawing.Point(72, 282)
+        Me.TG09Val.Location = New System.Drawing.Point(72, 280)
         Me.TG09Val.Name = "TG09Val"
-        Me.TG09Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG09Val.Size = New System.Drawing.Size(40, 16)
         Me.TG09Val.TabIndex = 19
         Me.TG09Val.Text = "000"
         Me.TG09Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1073,16 +1073,16 @@ Partial Public Class WizDisplay
         '
         Me.TG10.Location = New System.Drawing.Point(116, 226)
         Me.TG10.Name = "TG10"
-        Me.TG10.Size = New System.Drawing.Size(104, 56)
+        Me.TG10.Size = New System.Drawing.Size(104, 54)
         Me.TG10.TabIndex = 20
         Me.TG10.Tag = CType(GaugeIX.TRIP_TOTAL10, Integer)
         '
         'TG10Val
         '
         Me.TG10Val.ForeColor = System.Drawing.Color.White
-        Me.TG10Val.Location = New System.Drawing.Point(180, 282)
+        Me.TG10Val.Location = New System.Drawing.Point(180, 280)
         Me.TG10Val.Name = "TG10Val"
-        Me.TG10Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG10Val.Size = New System.Drawing.Size(40, 16)
         Me.TG10Val.TabIndex = 21
         Me.TG10Val.Text = "000"
         Me.TG10Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -1091,16 +1091,16 @@ Partial Public Class WizDisplay
         '
         Me.TG11.Location = New System.Drawing.Point(224, 226)
         Me.TG11.Name = "TG11"
-        Me.TG11.Size = New System.Drawing.Size(104, 56)
+        Me.TG11.Size = New System.Drawing.Size(104, 54)
         Me.TG11.TabIndex = 22
         Me.TG11.Tag = CType(GaugeIX.TRIP_TOTAL11, Integer)
         '
         'TG11Val
         '
         Me.TG11Val.ForeColor = System.Drawing.Color.White
-        Me.TG11Val.Location = New System.Drawing.Point(288, 282)
+        Me.TG11Val.Location = New System.Drawing.Point(288, 280)
         Me.TG11Val.Name = "TG11Val"
-        Me.TG11Val.Size = New System.Drawing.Size(40, 13)
+        Me.TG11Val.Size = New System.Drawing.Size(40, 16)
         Me.TG11Val.TabIndex = 23
         Me.TG11Val.Text = "000"
         Me.TG11Val.TextAlign = System.Drawing.ContentAlignment.MiddleRight
