@@ -249,12 +249,12 @@ Partial Public Class WizDisplay
                 .RangeCnt = AnnularsCnt + 1
                 For I = 0 To AnnularsCnt - 1
                     ' Limits are stored in tenths. For example, 29.5 is stored as 295.
-                    .limit(I) = MAP.Scales(0).Annulars(I).StartValue * 10
+                    .RangeData(I) = MAP.Scales(0).Annulars(I).StartValue * 10
                     ' CByte raises an overflow for a colour number above 255. The catch then skips
                     ' the remaining steps.
                     Gauge.colors(I) = CByte(ColorNoLookup(CType(MAP.Scales(0).Annulars(I), Shape).BackColor))
                 Next
-                .limit(AnnularsCnt) = MAP.Scales(0).Annulars(AnnularsCnt - 1).StopValue * 10
+                .RangeData(AnnularsCnt) = MAP.Scales(0).Annulars(AnnularsCnt - 1).StopValue * 10
             End With
             MAP.Scales(0).Ticks(0).Delta = MapGauge.Scales(0).Ticks(0).Delta
             MAP.Scales(0).Ticks(1).Delta = MapGauge.Scales(0).Ticks(1).Delta

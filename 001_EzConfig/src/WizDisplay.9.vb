@@ -415,12 +415,12 @@ Partial Public Class WizDisplay
                             ConfigureGauge(index, dcfg, lmt, Not OKtoChange(dcfg.limit_idx))
                             ' The redline is the second-to-last limit. For example, with RangeCnt
                             ' = 4 it is limit(2).
-                            lblCHTRedline.Text = CStr(lmt.limit(lmt.RangeCnt - 2))      ' Max limit range
+                            lblCHTRedline.Text = CStr(lmt.RangeData(lmt.RangeCnt - 2))      ' Max limit range
                             If Not dcfg.label Is Nothing Then RemoveGaugeFromList(dcfg.label)
                         Case 12                                         ' EGT
                             ConfigureGauge(index, dcfg, lmt, Not OKtoChange(dcfg.limit_idx))
-                            lblEGTRedline.Text = CStr(lmt.limit(lmt.RangeCnt - 2))      ' Max limit range
-                            lblEGTMin.Text = CStr(lmt.limit(0))      ' Min limit range
+                            lblEGTRedline.Text = CStr(lmt.RangeData(lmt.RangeCnt - 2))      ' Max limit range
+                            lblEGTMin.Text = CStr(lmt.RangeData(0))      ' Min limit range
                             lblTIT.Visible = EDM.Cfg.TIT1_Enable
                             lblTIT.ForeColor = IIf(OKtoChange(20), Color.White, Color.Red)
                             If Not dcfg.label Is Nothing Then RemoveGaugeFromList(dcfg.label)
