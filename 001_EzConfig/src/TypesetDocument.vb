@@ -29,7 +29,7 @@ Public Class TypesetDocument
     Private Const TWIPS_PER_INCH As Single = 1445.0F
 
     Private Prt As PrinterSettings
-    Private PrintFont As MyFont
+    Private PrintFont As New MyFont
     Private Class MyFont
         Private m_Family As FontFamily
         Private m_Size As Single
@@ -268,7 +268,8 @@ Public Class TypesetDocument
             PrinterName = PrinterSettings.PrinterName
         End Get
         Set(ByVal Value As String)
-            PrinterSettings.PrinterName = Value
+            ' An empty name leaves the printer as it is, the default one unless set before.
+            If Value <> "" Then PrinterSettings.PrinterName = Value
         End Set
     End Property
 
