@@ -112,6 +112,7 @@ Partial Public Class Wizard
         Me.StatusBar1.Location = New System.Drawing.Point(0, 348)
         Me.StatusBar1.Name = "StatusBar1"
         Me.StatusBar1.Size = New System.Drawing.Size(536, 22)
+        Me.StatusBar1.SizingGrip = False
         Me.StatusBar1.TabIndex = 4
         '
         'btnPrev
@@ -163,7 +164,7 @@ Partial Public Class Wizard
         '
         'Wizard
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(536, 370)
         Me.Controls.Add(Me.lblChanged)
         Me.Controls.Add(Me.btnFinish)

@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 Imports System.IO
 Imports Xunit
 Imports Glb = EzConfig.Globals
