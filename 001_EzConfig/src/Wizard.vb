@@ -19,6 +19,7 @@ Public Class Wizard
         MyPath = My.Application.Info.DirectoryPath & Path.DirectorySeparatorChar
         mnuExpert.Checked = My.Settings.ExpertMode
 
+        Array.Clear(Pages, 0, Pages.Length)
         Pages(PageNames.WELCOME) = New WizWelcome
         Pages(PageNames.CABLE_UP) = New WizConnect
         Pages(PageNames.DISPLAY_CFG) = New WizDisplay
@@ -86,9 +87,7 @@ Public Class Wizard
         For Each page As UserControl In Pages
             If page IsNot Nothing Then page.Visible = (page Is Pages(idx))
         Next
-        btnPrev.Enabled = idx > PageNames.WELCOME
-        btnNext.Enabled = idx < PageNames.FINISH_UP
-        btnFinish.Enabled = idx = PageNames.FINISH_UP
+        EnableNavigation(True)
     End Sub
 
     ''' <summary>
@@ -144,10 +143,13 @@ Public Class Wizard
         If LeavePage(PageIndex, False) Then ShowPage(StepFrom(PageIndex, -1))
     End Sub
 
+    ''' <summary>
+    ''' False disables the buttons while a job runs; True enables those the current page allows.
+    ''' </summary>
     Private Sub EnableNavigation(ByVal flag As Boolean)
-        btnNext.Enabled = flag
-        btnPrev.Enabled = flag
-        btnFinish.Enabled = flag
+        btnPrev.Enabled = flag AndAlso PageIndex > PageNames.WELCOME
+        btnNext.Enabled = flag AndAlso PageIndex < PageNames.FINISH_UP
+        btnFinish.Enabled = flag AndAlso PageIndex = PageNames.FINISH_UP
         Cursor = IIf(flag, Cursors.Default, Cursors.WaitCursor)
     End Sub
 
@@ -191,7 +193,7 @@ Public Class Wizard
             If ok AndAlso savePage.cbSetClock.Checked Then ok = EDM.SetTimeDate(savePage.TimePicker1.Value)
             If ok AndAlso My.Settings.ResetAfterChange Then EDM.SWReset()
         Finally
-            ShowPage(PageIndex)
+            EnableNavigation(True)
         End Try
         If Not ok Then
             UpdateStatus(EDM.Status)
