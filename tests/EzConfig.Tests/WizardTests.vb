@@ -4,19 +4,11 @@ Imports Xunit
 Imports Glb = EzConfig.Globals
 Imports PN = EzConfig.Globals.PageNames
 
-' The Wizard as My.Application shows it (My.Forms.Wizard), against the device stand-in that
-' EDMDeviceFixture (tests of the device stand-in, stubs/EDMDevice) starts on a line in the working
-' directory and stops when disposed.
+' The Wizard as My.Application shows it (My.Forms.Wizard), against the device stand-in on the line
+' that EdmLine (the device stand-in's tests) starts in a fresh current directory, where it is COM1.
 Public Class WizardTests
-    Implements IClassFixture(Of EDMDeviceFixture)
 
-    Private ReadOnly Device As EDMDeviceFixture
-
-    Public Sub New(ByVal device As EDMDeviceFixture)
-        Me.Device = device
-    End Sub
-
-    Friend Shared Function ShowWizard() As Global.EzConfig.Wizard
+    Private Shared Function ShowWizard() As Global.EzConfig.Wizard
         With Global.EzConfig.My.MySettings.Default
             .ComPort = ""
             .ExpertMode = False
@@ -29,7 +21,7 @@ Public Class WizardTests
         Return w
     End Function
 
-    ''' <summary>Welcome, then connect page, then Next connects and shows the probes page.</summary>
+    ''' <summary>Welcome, then the connect page, whose Next connects and shows the probes page.</summary>
     Private Shared Function Connected() As Global.EzConfig.Wizard
         Dim w As Global.EzConfig.Wizard = ShowWizard()
         w.btnNext.PerformClick()
@@ -40,26 +32,26 @@ Public Class WizardTests
 
     <Fact>
     Public Sub NextFromTheStartConnectsAndLoadsTheProbesPage()
-        Dim w As Global.EzConfig.Wizard = Connected()
-        Try
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
             Dim probes As Global.EzConfig.WizProbes = Glb.Pages(PN.PROBE_CFG)
             Assert.True(probes.Visible)
-            Assert.False(Glb.EDM.Offline)
-            Assert.Equal(Device.PortName, Global.EzConfig.My.MySettings.Default.ComPort)
+            Assert.Equal("COM1", Global.EzConfig.My.MySettings.Default.ComPort)
             Assert.Equal("Probe data loaded", w.StatusBar1.Text)
+            Assert.Equal("N12345__", Glb.EDM.Cfg.tail_no)
             Assert.Equal(Glb.EDM.Cfg.OilP_Enable, probes.cbOilP.Checked)
-        Finally
-            w.Close()
-        End Try
+        End Using
     End Sub
 
     <Fact>
     Public Sub AChangeThenFinishIsReadBackFromTheDevice()
-        Dim w As Global.EzConfig.Wizard = Connected()
-        Dim probes As Global.EzConfig.WizProbes = Glb.Pages(PN.PROBE_CFG)
-        Dim wanted As Boolean = Not probes.cbOilP.Checked
-        Try
+        Using line As New EdmLine(True)
+            Dim wanted As Boolean
+            Dim w As Global.EzConfig.Wizard = Connected()
+            Dim probes As Global.EzConfig.WizProbes = Glb.Pages(PN.PROBE_CFG)
+            wanted = Not probes.cbOilP.Checked
             probes.cbOilP.Checked = wanted
+            ' The fuel page refuses to be left with the 'Auto' sensor type, which a user changes there.
+            Glb.EDM.Cfg.fuel_sensor_type = Global.EzConfig.CfgData.FS_TYPE.RESISTIVE
             Do While Glb.PageIndex < PN.FINISH_UP
                 Dim before As Integer = Glb.PageIndex
                 w.btnNext.PerformClick()
@@ -67,19 +59,16 @@ Public Class WizardTests
             Loop
             w.btnFinish.PerformClick()
             Assert.Equal("Configuration saved to the EDM", w.StatusBar1.Text)
-        Finally
             w.Close()
-        End Try
-        Assert.True(Glb.EDM.Open(Device.PortName, 19200))
-        Glb.EDM.Close()
-        Assert.Equal(wanted, Glb.EDM.Cfg.OilP_Enable)
+            Assert.True(Glb.EDM.Open("COM1", 19200), Glb.EDM.Status)
+            Assert.Equal(wanted, Glb.EDM.Cfg.OilP_Enable)
+        End Using
     End Sub
 
     <Fact>
     Public Sub ASavedConfigurationOpensAsItWasSaved()
-        Dim w As Global.EzConfig.Wizard = Connected()
-        Dim fname As String = Path.Combine(Path.GetTempPath(), "wizard-test.cfg")
-        Try
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
+            Dim fname As String = Path.Combine(line.Folder, "saved.cfg")
             Dim probes As Global.EzConfig.WizProbes = Glb.Pages(PN.PROBE_CFG)
             Dim cfg As String = Glb.EDM.Cfg.ToString()
             Dim map() As Byte = CType(Glb.EDM.GaugeMap.Clone(), Byte())
@@ -90,22 +79,15 @@ Public Class WizardTests
             Assert.Equal(cfg, Glb.EDM.Cfg.ToString())
             Assert.Equal(map, Glb.EDM.GaugeMap)
             Assert.Equal(Glb.EDM.Cfg.OilP_Enable, probes.cbOilP.Checked)
-        Finally
-            w.Close()
-            File.Delete(fname)
-            File.Delete(Path.ChangeExtension(fname, "dcf"))
-        End Try
+        End Using
     End Sub
 
     <Fact>
     Public Sub PrintingTheReportGivesAPageWithTheSerialNumber()
-        Dim w As Global.EzConfig.Wizard = Connected()
         Dim started As DateTime = DateTime.Now.AddSeconds(-1)
-        Try
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
             w.mnuPrint.PerformClick()
-        Finally
-            w.Close()
-        End Try
+        End Using
         Dim dirs() As String = {Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
         Dim pdf As String = Nothing
         For i As Integer = 1 To 60
@@ -121,33 +103,23 @@ Public Class WizardTests
         Next
         Assert.NotNull(pdf)
         Threading.Thread.Sleep(500)
-        Dim p As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim text As String = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
+        Dim psi As New ProcessStartInfo("pdftotext", """" & pdf & """ -")
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Dim text As String = Process.Start(psi).StandardOutput.ReadToEnd()
         Assert.Contains("EDM Configuration Report", text)
         Assert.Contains("SN:", text)
         Assert.Contains(Glb.EDM.SerialNumber.ToString(), text)
     End Sub
-End Class
 
-Public Class WizardWithoutDeviceTests
     <Fact>
     Public Sub NextWithNoDeviceStaysOnTheConnectPage()
-        Dim cwd As String = Environment.CurrentDirectory
-        Dim empty As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(empty)
-        Environment.CurrentDirectory = empty
-        Dim w As Global.EzConfig.Wizard = WizardTests.ShowWizard()
-        Try
+        Using line As New EdmLine(False), w As Global.EzConfig.Wizard = ShowWizard()
             w.btnNext.PerformClick()
             w.btnNext.PerformClick()
             Assert.Equal(CInt(PN.CABLE_UP), Glb.PageIndex)
             Assert.Equal("EDM not found", w.StatusBar1.Text)
             Assert.True(w.btnNext.Enabled)
-        Finally
-            w.Close()
-            Environment.CurrentDirectory = cwd
-            Directory.Delete(empty)
-        End Try
+        End Using
     End Sub
 End Class
