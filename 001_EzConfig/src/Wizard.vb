@@ -36,6 +36,8 @@ Public Class Wizard
 
     Private Sub Wizard_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         EDM.Close()
+        ' The debug window deletes a log it still holds when it closes; keep it beside the program.
+        If Dbg IsNot Nothing Then Dbg.CloseLog(Path.Combine(MyPath, "Logs"))
     End Sub
 
     Private Sub AddPage(ByVal page As UserControl)

@@ -22,7 +22,7 @@ Public Class EDMRulesTests
     End Sub
 
     ' Answers every modal box that opens (Yes, or OK) until the returned timer is disposed.
-    Private Shared Function AnswerYes() As Timer
+    Friend Shared Function AnswerYes() As Timer
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
                                For Each f As Form In New System.Collections.ArrayList(Application.OpenForms)

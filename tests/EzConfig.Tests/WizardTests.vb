@@ -22,7 +22,7 @@ Public Class WizardTests
     End Function
 
     ''' <summary>Welcome, then the connect page, whose Next connects and shows the probes page.</summary>
-    Private Shared Function Connected() As Global.EzConfig.Wizard
+    Friend Shared Function Connected() As Global.EzConfig.Wizard
         Dim w As Global.EzConfig.Wizard = ShowWizard()
         w.btnNext.PerformClick()
         w.btnNext.PerformClick()
