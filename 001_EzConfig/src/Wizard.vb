@@ -37,7 +37,12 @@ Public Class Wizard
     Private Sub Wizard_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
         EDM.Close()
         ' The debug window deletes a log it still holds when it closes; keep it beside the program.
-        If Dbg IsNot Nothing Then Dbg.CloseLog(Path.Combine(MyPath, "Logs"))
+        ' The window (which has no close box) goes with the wizard, so the program can end.
+        If Dbg IsNot Nothing Then
+            Dbg.CloseLog(Path.Combine(MyPath, "Logs"))
+            Dbg.Close()
+            Dbg = Nothing
+        End If
     End Sub
 
     Private Sub AddPage(ByVal page As UserControl)

@@ -8,8 +8,13 @@ Imports PN = EzConfig.Globals.PageNames
 ' the device stand-in on EdmLine's line.
 Public Class AlarmsTests
 
-    ''' <summary>Connects (WizardTests.Connected) and steps on to the page at idx.</summary>
+    ''' <summary>
+    ''' Connects (WizardTests.Connected) as a user does, not an automatic load (a DebugLevel with bit
+    ''' 128 under a test runner's arguments would set AutoLoad), and steps on to the page at idx.
+    ''' </summary>
     Private Shared Function OnPage(ByVal idx As PN) As Global.EzConfig.Wizard
+        Global.EzConfig.My.MySettings.Default.DebugLevel = 0
+        Glb.AutoLoad = False
         Dim w As Global.EzConfig.Wizard = WizardTests.Connected()
         Do While Glb.PageIndex < idx
             w.btnNext.PerformClick()
@@ -60,12 +65,14 @@ Public Class AlarmsTests
     Public Sub AChangeThatMovesAGaugeScaleShowsTheScaleChangeNotice()
         Using line As New EdmLine(True), w As Global.EzConfig.Wizard = OnPage(PN.DISPLAY_CFG)
             Dim page As Global.EzConfig.WizDisplay = Glb.Pages(PN.DISPLAY_CFG)
-            Dim shown As String = Nothing
+            Dim shown As New List(Of String)
             Dim t As New Timer With {.Interval = 50}
             AddHandler t.Tick, Sub()
                                    For Each f As Form In New System.Collections.ArrayList(Application.OpenForms)
                                        If TypeOf f Is Global.EzConfig.ScaleChangeInfo Then
-                                           shown = f.Text
+                                           shown.Add(f.Text)
+                                           ' Ticked, the notice is not shown again.
+                                           CType(f, Global.EzConfig.ScaleChangeInfo).cbDoNotShow.Checked = True
                                            CType(f, Global.EzConfig.ScaleChangeInfo).OK_Button.PerformClick()
                                        End If
                                    Next
@@ -74,12 +81,15 @@ Public Class AlarmsTests
             Try
                 GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(page.Gauge1, New Object() {EventArgs.Empty})
                 Application.DoEvents()
-                page.GaugeMax.Value = page.GaugeMax.Value + 7
-                page.btnPreview.PerformClick()
+                Assert.Empty(shown)
+                For i As Integer = 1 To 2
+                    page.GaugeMax.Value = page.GaugeMax.Value + 7
+                    page.btnPreview.PerformClick()
+                Next
             Finally
                 t.Dispose()
             End Try
-            Assert.Equal(Glb.EDM.GetGauge(1).DispCfg.label & " Gauge Scale Change Information", shown)
+            Assert.Equal(New String() {Glb.EDM.GetGauge(1).DispCfg.label & " Gauge Scale Change Information"}, shown.ToArray())
         End Using
     End Sub
 
@@ -88,6 +98,8 @@ Public Class AlarmsTests
         Dim s As Global.EzConfig.My.MySettings = Global.EzConfig.My.MySettings.Default
         Dim logs As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Logs")
         If Directory.Exists(logs) Then Directory.Delete(logs, True)
+        If Glb.Dbg IsNot Nothing Then Glb.Dbg.Close()
+        Glb.Dbg = Nothing
         Try
             s.ExtendedStatus = True
             s.DebugLog = True
@@ -99,6 +111,7 @@ Public Class AlarmsTests
                 Dim msg As String = Glb.GetLabel(Glb.MFD_MAP_IDX.REM_MAP_IDX) & " low limit set to " & page.LowRem.Value
                 Assert.Contains(msg, Glb.Dbg.Msgs.Items.Cast(Of String)())
                 w.Close()
+                Assert.Null(Glb.Dbg)
                 Dim files() As String = Directory.GetFiles(logs, "EzCfg_*.Log")
                 Assert.Single(files)
                 Assert.Contains(msg, File.ReadAllLines(files(0)))
@@ -109,6 +122,14 @@ Public Class AlarmsTests
             If Glb.Dbg IsNot Nothing Then Glb.Dbg.Close()
             Glb.Dbg = Nothing
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub WithoutExtendedStatusNoDebugWindowOpens()
+        Global.EzConfig.My.MySettings.Default.ExtendedStatus = False
+        Glb.Dbg = Nothing
+        Glb.StatusOut("FUEL REM low limit set to 15")
+        Assert.Null(Glb.Dbg)
     End Sub
 
 End Class
