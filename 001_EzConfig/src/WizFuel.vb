@@ -477,6 +477,14 @@ Public Class WizFuel
             cbAuxTankAlarm.Checked = LAuxTank.TankEnabled
             TypeNumPts1.SensorTypeLocked = False
             TypeNumPts2.SensorTypeLocked = False
+            ' The read buttons start hidden and disabled in the designer; an editable page offers
+            ' them, and NumPts is set again to hide those past the point count.
+            TypeNumPts1.ButtonsVisible = True
+            TypeNumPts2.ButtonsVisible = True
+            TypeNumPts1.ButtonsEnabled = True
+            TypeNumPts2.ButtonsEnabled = True
+            TypeNumPts1.NumPts = TypeNumPts1.NumPts
+            TypeNumPts2.NumPts = TypeNumPts2.NumPts
         End If
 
 

@@ -55,6 +55,7 @@ Partial Module EDMDevice
         PutW(d, CFG + 108, 280)     ' rpm_hi 2800
         PutW(d, CFG + 112, 270)     ' rpm_lim 2700
         d(CFG + 120) = 1            ' fuel sensor type: resistive (the program refuses Auto)
+        d(CFG + 121) = 2            ' fuel sensor points: 2 (the fewest the program offers)
         d(CFG + 118) = 165 : d(CFG + 119) = 12 ' hi_tit 1650, hi_cld 60
         PutText(d, CFG + 154, "EXPERIMENTAL", 20) ' aircraft_type
         PutW(d, CFG + 208, 70)      ' cdt_lim 350

@@ -1,0 +1,123 @@
+Imports Xunit
+Imports Glb = EzConfig.Globals
+Imports PN = EzConfig.Globals.PageNames
+
+' The fuel page (WizFuel with TankControl and TypeNumPts) as the Wizard hosts it, reached with Next
+' from the program's start against the device stand-in (EdmLine).
+Public Class FuelTests
+
+    Private Shared Function FuelPage() As Global.EzConfig.WizFuel
+        With Global.EzConfig.My.MySettings.Default
+            .ComPort = ""
+            .ExpertMode = False
+            .ExitWhenDone = False
+            .ResetAfterChange = False
+        End With
+        Dim w As Global.EzConfig.Wizard = Global.EzConfig.My.MyProject.Forms.Wizard
+        w.Show()
+        Application.DoEvents()
+        Do While Glb.PageIndex < PN.FUEL_CFG
+            Dim before As Integer = Glb.PageIndex
+            w.btnNext.PerformClick()
+            Assert.NotEqual(before, Glb.PageIndex)
+        Loop
+        Return Glb.Pages(PN.FUEL_CFG)
+    End Function
+
+    ' Answers every modal box that opens (Yes, or OK) and counts them, until disposed.
+    Private Class Answerer
+        Implements IDisposable
+        Public Boxes As Integer
+        Private ReadOnly m_Timer As New Timer With {.Interval = 50}
+        Public Sub New()
+            AddHandler m_Timer.Tick, Sub()
+                                         For Each f As Form In New System.Collections.ArrayList(Application.OpenForms)
+                                             If f.Modal Then
+                                                 f.DialogResult = DialogResult.Yes
+                                                 Boxes += 1
+                                             End If
+                                         Next
+                                     End Sub
+            m_Timer.Start()
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            m_Timer.Dispose()
+        End Sub
+    End Class
+
+    Private Shared Sub NextPage()
+        Global.EzConfig.My.MyProject.Forms.Wizard.btnNext.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub ATankTableEnteredIsSavedWhenLeavingThePage()
+        Using line As New EdmLine(True), a As New Answerer()
+            Dim fuel As Global.EzConfig.WizFuel = FuelPage()
+            ' The device's initial state: resistive, two points.
+            Assert.Equal(0, fuel.TypeNumPts1.SensorTypeIndex)
+            Assert.Equal(2, fuel.TypeNumPts1.NumPts)
+            fuel.LTank.TankEnabled = True
+            fuel.LTank.Reading(0) = 100
+            fuel.LTank.Reading(1) = 300
+            fuel.LTank.Quantity(1) = 20
+            NextPage()
+            Assert.Equal(CInt(PN.LCD_CFG), Glb.PageIndex)
+            Assert.True(Glb.EDM.Cfg.LVLL_Enable)
+            Assert.Equal(300S, Glb.EDM.Cfg.lvl_lft(1).rdg)
+            Assert.Equal(20D, Glb.EDM.Cfg.lvl_lft(1).val)
+            Assert.Equal(2, Glb.EDM.Cfg.fuel_sensor_pts)
+            Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReadEmptyLevelTakesTheEDMsFuelReadings()
+        Using line As New EdmLine(True), a As New Answerer()
+            Dim fuel As Global.EzConfig.WizFuel = FuelPage()
+            fuel.LTank.TankEnabled = True
+            fuel.RTank.TankEnabled = True
+            ' Reading needs the tanks enabled in the EDM's configuration too, as a save leaves them.
+            Glb.EDM.Cfg.LVLL_Enable = True
+            Glb.EDM.Cfg.LVLR_Enable = True
+            Dim btn As Button = CType(fuel.TypeNumPts1.Controls.Find("ReadLvl1Btn", True)(0), Button)
+            Assert.True(btn.Visible And btn.Enabled)
+            btn.PerformClick()
+            Assert.Equal(250D, fuel.LTank.Reading(0))
+            Assert.Equal(240D, fuel.RTank.Reading(0))
+            Assert.Equal(0, a.Boxes)
+            Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ATableThatIsNotAscendingKeepsThePage()
+        Using line As New EdmLine(True), a As New Answerer()
+            Dim fuel As Global.EzConfig.WizFuel = FuelPage()
+            fuel.LTank.TankEnabled = True
+            fuel.TypeNumPts1.NumPts = 3
+            fuel.LTank.Reading(0) = 100
+            fuel.LTank.Reading(1) = 300
+            fuel.LTank.Reading(2) = 200
+            fuel.LTank.Quantity(1) = 10
+            fuel.LTank.Quantity(2) = 20
+            Dim boxes As Integer = a.Boxes
+            NextPage()
+            Assert.Equal(CInt(PN.FUEL_CFG), Glb.PageIndex)
+            Assert.Equal(boxes + 1, a.Boxes)
+            Assert.Equal(2, Glb.EDM.Cfg.fuel_sensor_pts)
+            Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AutoSensorTypeIsRefused()
+        Using line As New EdmLine(True), a As New Answerer()
+            Dim fuel As Global.EzConfig.WizFuel = FuelPage()
+            fuel.TypeNumPts1.SensorTypeIndex = 4
+            NextPage()
+            Assert.Equal(CInt(PN.FUEL_CFG), Glb.PageIndex)
+            Assert.Equal(Global.EzConfig.CfgData.FS_TYPE.RESISTIVE, Glb.EDM.Cfg.fuel_sensor_type)
+            Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
+End Class
