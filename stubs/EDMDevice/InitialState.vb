@@ -45,7 +45,7 @@ Partial Module EDMDevice
         PutW(d, CFG + 28, 512)      ' amps1_rdg
         PutW(d, CFG + 30, 45)       ' low_end
         PutW(d, CFG + 32, 10)       ' low_rem 100
-        PutW(d, CFG + 74, 500)      ' main_tank
+        PutW(d, CFG + 74, 75)       ' main_tank 75 gal (the level gauges' 37.5 each, FUEL REM's 75.0)
         PutW(d, CFG + 76, 64)       ' map_lim 320
         PutW(d, CFG + 80, 299)      ' map_val
         PutText(d, CFG + 82, "N12345", 8)     ' tail_no

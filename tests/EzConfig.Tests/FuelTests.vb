@@ -120,4 +120,30 @@ Public Class FuelTests
             Global.EzConfig.My.MyProject.Forms.Wizard.Close()
         End Using
     End Sub
+    <Fact>
+    Public Sub TankSizeAndKFactorReachTheConfiguration()
+        Using line As New EdmLine(True), a As New Answerer()
+            Dim fuel As Global.EzConfig.WizFuel = FuelPage()
+            Assert.Equal(75D, fuel.MainSize.Value)
+            fuel.MainSize.Value = 60
+            fuel.KF1.Value = 3000
+            NextPage()
+            Assert.Equal(CInt(PN.LCD_CFG), Glb.PageIndex)
+            Assert.Equal(60, Glb.EDM.MainTankSize)
+            Assert.Equal(3000, Glb.EDM.Cfg.kf1)
+            Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ChangingUnitsConvertsAndReloadsThePage()
+        Using line As New EdmLine(True), a As New Answerer()
+            Dim fuel As Global.EzConfig.WizFuel = FuelPage()
+            fuel.cboUnits.SelectedIndex = 2     ' liters
+            Assert.Equal(2, Glb.EDM.Cfg.units_idx)
+            Assert.Equal(284D, fuel.MainSize.Value)     ' 75 gallons
+            Assert.Equal("Ltrs", fuel.lblMain.Text)
+            Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
 End Class
