@@ -146,4 +146,19 @@ Public Class FuelTests
             Global.EzConfig.My.MyProject.Forms.Wizard.Close()
         End Using
     End Sub
+    <Fact>
+    Public Sub ANewSensorTypeClearsTheTablesAndIsSaved()
+        Using line As New EdmLine(True), a As New Answerer()
+            Dim fuel As Global.EzConfig.WizFuel = FuelPage()
+            fuel.LTank.TankEnabled = True
+            fuel.LTank.Reading(0) = 100
+            fuel.TypeNumPts1.SensorTypeIndex = 1    ' capacitive
+            Assert.Equal(1, fuel.TypeNumPts2.SensorTypeIndex)
+            Assert.False(fuel.LTank.TankEnabled)
+            Assert.Equal(0D, fuel.LTank.Reading(0))
+            NextPage()
+            Assert.Equal(Global.EzConfig.CfgData.FS_TYPE.CAPACITIVE, Glb.EDM.Cfg.fuel_sensor_type)
+            Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
 End Class
