@@ -375,7 +375,7 @@ Public Class ExpertCal
             Try
                 ' Aircraft settings are reset and saved before the datalog is erased.
                 EDM.Cfg.AC_Type = ""
-                EDM.SetSN("0")
+                If EDM.SetSN("0") Then EDM.Cal.SetSN("0")
                 EDM.Cfg.tail_no = ""
                 EDM.LoadDfltDisplay()
                 EDM.SaveAll()
