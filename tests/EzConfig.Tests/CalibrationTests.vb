@@ -36,6 +36,8 @@ Public Class CalibrationTests
         Global.EzConfig.My.MyProject.Forms.Wizard.Close()
         Global.EzConfig.My.MySettings.Default.DebugLevel = 0
         Global.EzConfig.My.MySettings.Default.ExpertMode = False
+        ' DebugLevel bit &H80 with command-line arguments (the test runner's) turns AutoLoad on.
+        Glb.AutoLoad = False
     End Sub
 
     ''' <summary>
@@ -166,6 +168,23 @@ Public Class CalibrationTests
                 Assert.Equal("4321", line.State("serial", "4321"))
                 Assert.Equal(4321, Glb.EDM.SerialNumber)
                 Assert.Equal("0", line.State("datalog", "0"))
+            Finally
+                CloseWizard()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ASerialNumberAbove32767IsRefused()
+        Using line As New EdmLine(True)
+            Try
+                Dim cal As Global.EzConfig.ExpertCal = CalPage(Global.EzConfig.Globals.DEBUG_FLAGS.FACTORY_CALIBRATION)
+                cal.tbSerialNo.Text = "40000"
+                Using Answer()
+                    cal.btnSetSN.PerformClick()
+                End Using
+                Assert.Equal(1234, Glb.EDM.SerialNumber)
+                Assert.Equal("1234", line.State("serial", "40000"))
             Finally
                 CloseWizard()
             End Try
