@@ -291,7 +291,7 @@ Public Class ExpertCfg
                 LockPrimaryCtl(cbITT, EDM.Cfg.ITT_Primary)
                 LockPrimaryCtl(cbMAP, EDM.Cfg.MAP_Primary)
                 LockPrimaryCtl(cbN1, EDM.Cfg.Ng_Primary)
-                LockPrimaryCtl(cbN2, EDM.Cfg.Np_Enable)
+                LockPrimaryCtl(cbN2, EDM.Cfg.Np_Primary)
                 LockPrimaryCtl(rbNo_OAT, EDM.Cfg.OAT_Primary)
                 LockPrimaryCtl(cbOilP, EDM.Cfg.OILP_Hi_Primary Or EDM.Cfg.OILP_Lo_Primary)
                 LockPrimaryCtl(cbOilT, EDM.Cfg.OILT_Hi_Primary Or EDM.Cfg.OILT_Lo_Primary)

@@ -71,11 +71,13 @@ Public Class Wizard
 #Region " Navigation "
 
     ''' <summary>
-    ''' The next slot holding a page in direction dirn (+1 or -1); slots with no page are skipped.
+    ''' The next slot holding a page in direction dirn (+1 or -1); slots with no page are skipped,
+    ''' and so is the EDM930 options page (WizLCDCcfg) for any other model.
     ''' </summary>
     Private Function StepFrom(ByVal idx As Integer, ByVal dirn As Integer) As Integer
         Dim n As Integer = idx + dirn
-        Do While n > PageNames.WELCOME AndAlso n < PageNames.FINISH_UP AndAlso Pages(n) Is Nothing
+        Do While n > PageNames.WELCOME AndAlso n < PageNames.FINISH_UP AndAlso (Pages(n) Is Nothing OrElse _
+            (n = PageNames.LCD_CFG AndAlso Not EDM.ModelName.StartsWith("EDM930")))
             n += dirn
         Loop
         Return n

@@ -8,7 +8,7 @@ Imports PN = EzConfig.Globals.PageNames
 ' that EdmLine (the device stand-in's tests) starts in a fresh current directory, where it is COM1.
 Public Class WizardTests
 
-    Private Shared Function ShowWizard() As Global.EzConfig.Wizard
+    Friend Shared Function ShowWizard() As Global.EzConfig.Wizard
         With Global.EzConfig.My.MySettings.Default
             .ComPort = ""
             .ExpertMode = False
@@ -22,7 +22,7 @@ Public Class WizardTests
     End Function
 
     ''' <summary>Welcome, then the connect page, whose Next connects and shows the probes page.</summary>
-    Private Shared Function Connected() As Global.EzConfig.Wizard
+    Friend Shared Function Connected() As Global.EzConfig.Wizard
         Dim w As Global.EzConfig.Wizard = ShowWizard()
         w.btnNext.PerformClick()
         w.btnNext.PerformClick()

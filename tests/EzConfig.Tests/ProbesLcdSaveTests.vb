@@ -1,0 +1,137 @@
+Imports System.Globalization
+Imports Xunit
+Imports Glb = EzConfig.Globals
+Imports PN = EzConfig.Globals.PageNames
+
+' The probes and options pages (WizProbes, ExpertCfg in expert mode), the EDM930 options page
+' (WizLCDCcfg) and the save page's clock (WizSave) as the Wizard hosts them, against the device
+' stand-in (EdmLine, a piston EDM900), reached as WizardTests reaches them.
+Public Class ProbesLcdSaveTests
+
+    Private Shared Sub NextTo(ByVal w As Global.EzConfig.Wizard, ByVal idx As Integer)
+        Do While Glb.PageIndex < idx
+            Dim before As Integer = Glb.PageIndex
+            w.btnNext.PerformClick()
+            Assert.NotEqual(before, Glb.PageIndex)
+        Loop
+    End Sub
+
+    ''' <summary>Finish on the save page, then a fresh Open reads back what the device holds.</summary>
+    Private Shared Sub FinishAndReopen(ByVal w As Global.EzConfig.Wizard)
+        NextTo(w, PN.FINISH_UP)
+        w.btnFinish.PerformClick()
+        Assert.Equal("Configuration saved to the EDM", w.StatusBar1.Text)
+        w.Close()
+        Assert.True(Glb.EDM.Open("COM1", 19200), Glb.EDM.Status)
+    End Sub
+
+    <Fact>
+    Public Sub ExpertModeProbeChangeReachesTheDevice()
+        Using line As New EdmLine(True)
+            Dim w As Global.EzConfig.Wizard = WizardTests.Connected()
+            w.mnuExpert.PerformClick()
+            Dim page As Global.EzConfig.ExpertCfg = Glb.Pages(PN.PROBE_CFG)
+            Assert.True(page.Visible)
+            Dim wanted As Boolean = Not page.cbTIT1.Checked
+            page.cbTIT1.Checked = wanted
+            FinishAndReopen(w)
+            Assert.Equal(wanted, Glb.EDM.Cfg.TIT1_Enable)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OnAPrimaryEdmN2LocksOnlyWhenNpIsPrimary()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+            Glb.EDM.Cfg.cfg7 = Glb.EDM.Cfg.cfg7 Or Global.EzConfig.CfgData.Cfg7Bits.PRIMARY_INSTRUMENT
+            Glb.EDM.Cfg.Np_Enable = True
+            Glb.EDM.Cfg.Np_Primary = False
+            w.mnuExpert.PerformClick()
+            Dim page As Global.EzConfig.ExpertCfg = Glb.Pages(PN.PROBE_CFG)
+            Assert.True(page.cbN2.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PickingCelsiusClearsEgtInF()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+            Dim probes As Global.EzConfig.WizProbes = Glb.Pages(PN.PROBE_CFG)
+            Assert.True(Glb.EDM.Cfg.EGT_Is_F)
+            probes.rbEngTempInC.Checked = True
+            Assert.False(Glb.EDM.Cfg.EGT_Is_F)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnEdm930OptionReachesTheDevice()
+        Using line As New EdmLine(True)
+            Dim w As Global.EzConfig.Wizard = WizardTests.Connected()
+            Glb.EDM.Cfg.cfg3 = Glb.EDM.Cfg.cfg3 Or Global.EzConfig.CfgData.Cfg3Bits.LCD_Enable
+            NextTo(w, PN.LCD_CFG)
+            Assert.Equal(CInt(PN.LCD_CFG), Glb.PageIndex)
+            Dim lcd As Global.EzConfig.WizLCDCcfg = Glb.Pages(PN.LCD_CFG)
+            Assert.Equal(Glb.EDM.Cfg.ShowStats, lcd.cbStats.Checked)
+            lcd.cbStats.Checked = Not lcd.cbStats.Checked
+            Dim wanted As Boolean = lcd.cbStats.Checked
+            Assert.True(wanted = Glb.EDM.Cfg.ShowStats, "A " & wanted)
+            NextTo(w, PN.FINISH_UP)
+            Assert.True(wanted = Glb.EDM.Cfg.ShowStats, "B")
+            FinishAndReopen(w)
+            Assert.Equal("EDM930", Glb.EDM.ModelName)
+            Assert.Equal(wanted, Glb.EDM.Cfg.ShowStats)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnEdm900SkipsTheEdm930OptionsBothWays()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+            NextTo(w, PN.LCD_CFG)
+            Assert.Equal(CInt(PN.FINISH_UP), Glb.PageIndex)
+            w.btnPrev.PerformClick()
+            Assert.Equal(CInt(PN.FUEL_CFG), Glb.PageIndex)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FinishSetsTheEdmClockToThePickersTime()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+            NextTo(w, PN.FINISH_UP)
+            Dim save As Global.EzConfig.WizSave = Glb.Pages(PN.FINISH_UP)
+            save.cbSetClock.Checked = True
+            Dim before As DateTime = save.TimePicker1.Value
+            w.btnFinish.PerformClick()
+            Assert.Equal("Configuration saved to the EDM", w.StatusBar1.Text)
+            Dim clock As DateTime = DateTime.ParseExact(line.State("clock", "?"), "MMddyyHHmmss", CultureInfo.InvariantCulture)
+            Assert.InRange(clock, before.AddSeconds(2), save.TimePicker1.Value.AddSeconds(4))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FinishLeavesTheClockWhenSetClockIsOff()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+            NextTo(w, PN.FINISH_UP)
+            Dim save As Global.EzConfig.WizSave = Glb.Pages(PN.FINISH_UP)
+            save.cbSetClock.Checked = False
+            Assert.False(save.TimePicker1.Enabled)
+            w.btnFinish.PerformClick()
+            Assert.Equal("Configuration saved to the EDM", w.StatusBar1.Text)
+            Assert.Equal("", line.State("clock", "?"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GmtForcesThe24HourClock()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+            NextTo(w, PN.FINISH_UP)
+            Dim save As Global.EzConfig.WizSave = Glb.Pages(PN.FINISH_UP)
+            save.cbSetClock.Checked = True
+            save.rbLocalTime.Checked = True
+            save.rb12Hour.Checked = True
+            Assert.True(save.TimePicker1.TwelveHourClock)
+            save.rbGMT.Checked = True
+            Assert.True(save.rb24Hour.Checked)
+            Assert.False(save.TimePicker1.TwelveHourClock)
+            Assert.False(save.rb12Hour.Visible)
+            save.rbLocalTime.Checked = True
+        End Using
+    End Sub
+End Class
