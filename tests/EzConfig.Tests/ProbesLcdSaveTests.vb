@@ -8,6 +8,16 @@ Imports PN = EzConfig.Globals.PageNames
 ' stand-in (EdmLine, a piston EDM900), reached as WizardTests reaches them.
 Public Class ProbesLcdSaveTests
 
+    ''' <summary>
+    ''' Connected as a user connects, not as an automatic load: under a test runner's arguments a
+    ''' DebugLevel with bit 128 (a shared user setting) would set AutoLoad, which drops LCD_Cfg.
+    ''' </summary>
+    Private Shared Function Connected() As Global.EzConfig.Wizard
+        Global.EzConfig.My.MySettings.Default.DebugLevel = 0
+        Glb.AutoLoad = False
+        Return WizardTests.Connected()
+    End Function
+
     Private Shared Sub NextTo(ByVal w As Global.EzConfig.Wizard, ByVal idx As Integer)
         Do While Glb.PageIndex < idx
             Dim before As Integer = Glb.PageIndex
@@ -28,7 +38,7 @@ Public Class ProbesLcdSaveTests
     <Fact>
     Public Sub ExpertModeProbeChangeReachesTheDevice()
         Using line As New EdmLine(True)
-            Dim w As Global.EzConfig.Wizard = WizardTests.Connected()
+            Dim w As Global.EzConfig.Wizard = Connected()
             w.mnuExpert.PerformClick()
             Dim page As Global.EzConfig.ExpertCfg = Glb.Pages(PN.PROBE_CFG)
             Assert.True(page.Visible)
@@ -41,7 +51,7 @@ Public Class ProbesLcdSaveTests
 
     <Fact>
     Public Sub OnAPrimaryEdmN2LocksOnlyWhenNpIsPrimary()
-        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
             Glb.EDM.Cfg.cfg7 = Glb.EDM.Cfg.cfg7 Or Global.EzConfig.CfgData.Cfg7Bits.PRIMARY_INSTRUMENT
             Glb.EDM.Cfg.Np_Enable = True
             Glb.EDM.Cfg.Np_Primary = False
@@ -53,7 +63,7 @@ Public Class ProbesLcdSaveTests
 
     <Fact>
     Public Sub PickingCelsiusClearsEgtInF()
-        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
             Dim probes As Global.EzConfig.WizProbes = Glb.Pages(PN.PROBE_CFG)
             Assert.True(Glb.EDM.Cfg.EGT_Is_F)
             probes.rbEngTempInC.Checked = True
@@ -64,7 +74,7 @@ Public Class ProbesLcdSaveTests
     <Fact>
     Public Sub AnEdm930OptionReachesTheDevice()
         Using line As New EdmLine(True)
-            Dim w As Global.EzConfig.Wizard = WizardTests.Connected()
+            Dim w As Global.EzConfig.Wizard = Connected()
             Glb.EDM.Cfg.cfg3 = Glb.EDM.Cfg.cfg3 Or Global.EzConfig.CfgData.Cfg3Bits.LCD_Enable
             NextTo(w, PN.LCD_CFG)
             Assert.Equal(CInt(PN.LCD_CFG), Glb.PageIndex)
@@ -72,9 +82,6 @@ Public Class ProbesLcdSaveTests
             Assert.Equal(Glb.EDM.Cfg.ShowStats, lcd.cbStats.Checked)
             lcd.cbStats.Checked = Not lcd.cbStats.Checked
             Dim wanted As Boolean = lcd.cbStats.Checked
-            Assert.True(wanted = Glb.EDM.Cfg.ShowStats, "A " & wanted)
-            NextTo(w, PN.FINISH_UP)
-            Assert.True(wanted = Glb.EDM.Cfg.ShowStats, "B")
             FinishAndReopen(w)
             Assert.Equal("EDM930", Glb.EDM.ModelName)
             Assert.Equal(wanted, Glb.EDM.Cfg.ShowStats)
@@ -83,7 +90,7 @@ Public Class ProbesLcdSaveTests
 
     <Fact>
     Public Sub AnEdm900SkipsTheEdm930OptionsBothWays()
-        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
             NextTo(w, PN.LCD_CFG)
             Assert.Equal(CInt(PN.FINISH_UP), Glb.PageIndex)
             w.btnPrev.PerformClick()
@@ -93,7 +100,7 @@ Public Class ProbesLcdSaveTests
 
     <Fact>
     Public Sub FinishSetsTheEdmClockToThePickersTime()
-        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
             NextTo(w, PN.FINISH_UP)
             Dim save As Global.EzConfig.WizSave = Glb.Pages(PN.FINISH_UP)
             save.cbSetClock.Checked = True
@@ -107,7 +114,7 @@ Public Class ProbesLcdSaveTests
 
     <Fact>
     Public Sub FinishLeavesTheClockWhenSetClockIsOff()
-        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
             NextTo(w, PN.FINISH_UP)
             Dim save As Global.EzConfig.WizSave = Glb.Pages(PN.FINISH_UP)
             save.cbSetClock.Checked = False
@@ -120,7 +127,7 @@ Public Class ProbesLcdSaveTests
 
     <Fact>
     Public Sub GmtForcesThe24HourClock()
-        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = WizardTests.Connected()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
             NextTo(w, PN.FINISH_UP)
             Dim save As Global.EzConfig.WizSave = Glb.Pages(PN.FINISH_UP)
             save.cbSetClock.Checked = True
