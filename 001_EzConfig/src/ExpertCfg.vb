@@ -149,6 +149,8 @@ Public Class ExpertCfg
                     Case 5 : cbFP5.Checked = True
                 End Select
             End If
+            ' The loaded box counts as selected, so one click on it deselects it.
+            FPSensor = IIf(EDM.Cfg.FuelP_Enable, EDM.Cfg.FPTransducer, -1)
 
 
             cbDifF.Checked = EDM.Cfg.Differential_Fuel_Enable

@@ -62,6 +62,19 @@ Public Class ProbesLcdSaveTests
     End Sub
 
     <Fact>
+    Public Sub UncheckingTheLoadedFuelPressureSensorTurnsFuelPressureOff()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
+            w.mnuExpert.PerformClick()
+            Dim page As Global.EzConfig.ExpertCfg = Glb.Pages(PN.PROBE_CFG)
+            Assert.True(Glb.EDM.Cfg.FuelP_Enable)
+            Assert.True(page.cbFP1.Checked)
+            page.cbFP1.Checked = False
+            Assert.False(page.cbFP1.Checked)
+            Assert.False(Glb.EDM.Cfg.FuelP_Enable)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PickingCelsiusClearsEgtInF()
         Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
             Dim probes As Global.EzConfig.WizProbes = Glb.Pages(PN.PROBE_CFG)
