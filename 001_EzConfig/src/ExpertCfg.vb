@@ -149,6 +149,8 @@ Public Class ExpertCfg
                     Case 5 : cbFP5.Checked = True
                 End Select
             End If
+            ' The loaded box counts as selected, so one click on it deselects it.
+            FPSensor = IIf(EDM.Cfg.FuelP_Enable, EDM.Cfg.FPTransducer, -1)
 
 
             cbDifF.Checked = EDM.Cfg.Differential_Fuel_Enable
@@ -291,7 +293,7 @@ Public Class ExpertCfg
                 LockPrimaryCtl(cbITT, EDM.Cfg.ITT_Primary)
                 LockPrimaryCtl(cbMAP, EDM.Cfg.MAP_Primary)
                 LockPrimaryCtl(cbN1, EDM.Cfg.Ng_Primary)
-                LockPrimaryCtl(cbN2, EDM.Cfg.Np_Enable)
+                LockPrimaryCtl(cbN2, EDM.Cfg.Np_Primary)
                 LockPrimaryCtl(rbNo_OAT, EDM.Cfg.OAT_Primary)
                 LockPrimaryCtl(cbOilP, EDM.Cfg.OILP_Hi_Primary Or EDM.Cfg.OILP_Lo_Primary)
                 LockPrimaryCtl(cbOilT, EDM.Cfg.OILT_Hi_Primary Or EDM.Cfg.OILT_Lo_Primary)
