@@ -7,15 +7,7 @@ Imports PN = EzConfig.Globals.PageNames
 Public Class FuelTests
 
     Private Shared Function FuelPage() As Global.EzConfig.WizFuel
-        With Global.EzConfig.My.MySettings.Default
-            .ComPort = ""
-            .ExpertMode = False
-            .ExitWhenDone = False
-            .ResetAfterChange = False
-        End With
-        Dim w As Global.EzConfig.Wizard = Global.EzConfig.My.MyProject.Forms.Wizard
-        w.Show()
-        Application.DoEvents()
+        Dim w As Global.EzConfig.Wizard = WizardTests.ShowWizard()
         Do While Glb.PageIndex < PN.FUEL_CFG
             Dim before As Integer = Glb.PageIndex
             w.btnNext.PerformClick()
