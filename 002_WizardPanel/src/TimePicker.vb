@@ -94,9 +94,9 @@ Public Class TimePicker
     End Function 'ValueString 
 
     ''' <summary>
-    ''' Takes a typed HH:mm or HH:mm:ss as the time of the date shown. The wheel offset is added
-    ''' back, so Value then returns the typed time. On the 12-hour clock the shown half of the day
-    ''' is kept. Text that is not a time leaves Value as it was.
+    ''' Takes a typed HH:mm or HH:mm:ss as the time of the date shown; like a clock time, Value then
+    ''' subtracts the wheel offset from it. On the 12-hour clock the shown half of the day is kept.
+    ''' Text that is not a time leaves Value as it was.
     ''' </summary>
     Private Sub SetValue(ByVal s As String)
         Dim parts() As String = s.Trim.Split(":"c)
@@ -109,7 +109,7 @@ Public Class TimePicker
             hh = (hh Mod 12) + If(Value.Hour >= 12, 12, 0)
         End If
         If hh < 0 OrElse hh > 23 OrElse mm < 0 OrElse mm > 59 OrElse ss < 0 OrElse ss > 59 Then Exit Sub
-        m_Value = Value.Date.Add(New TimeSpan(hh, mm, ss)).Add(m_Offset)
+        m_Value = Value.Date.Add(New TimeSpan(hh, mm, ss))
     End Sub 'SetValue 
 
     ''' <summary>
