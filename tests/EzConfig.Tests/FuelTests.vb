@@ -53,7 +53,7 @@ Public Class FuelTests
             fuel.LTank.Reading(1) = 300
             fuel.LTank.Quantity(1) = 20
             NextPage()
-            Assert.Equal(CInt(PN.LCD_CFG), Glb.PageIndex)
+            Assert.Equal(CInt(PN.FINISH_UP), Glb.PageIndex) ' the EDM930 page is skipped on this EDM900
             Assert.True(Glb.EDM.Cfg.LVLL_Enable)
             Assert.Equal(300S, Glb.EDM.Cfg.lvl_lft(1).rdg)
             Assert.Equal(20D, Glb.EDM.Cfg.lvl_lft(1).val)
@@ -120,7 +120,7 @@ Public Class FuelTests
             fuel.MainSize.Value = 60
             fuel.KF1.Value = 3000
             NextPage()
-            Assert.Equal(CInt(PN.LCD_CFG), Glb.PageIndex)
+            Assert.Equal(CInt(PN.FINISH_UP), Glb.PageIndex)
             Assert.Equal(60, Glb.EDM.MainTankSize)
             Assert.Equal(3000, Glb.EDM.Cfg.kf1)
             Global.EzConfig.My.MyProject.Forms.Wizard.Close()

@@ -9,6 +9,8 @@ Imports PN = EzConfig.Globals.PageNames
 Public Class WizardTests
 
     Friend Shared Function ShowWizard() As Global.EzConfig.Wizard
+        ' A test that failed half-way leaves its Wizard open: close it, so this one starts at Welcome.
+        If Global.EzConfig.My.MyProject.Forms.Wizard.Visible Then Global.EzConfig.My.MyProject.Forms.Wizard.Close()
         With Global.EzConfig.My.MySettings.Default
             .ComPort = ""
             .ExpertMode = False
