@@ -21,7 +21,7 @@ Namespace EDMComm
         Private m_Running As Boolean
         Private m_Lock As New Object
         Private m_Expected As Integer
-        Private m_Buf As New List(Of Byte)
+        Private m_Buf As New ArrayList
         Private m_Ui As SynchronizationContext
 
         Public Sub New()
@@ -166,14 +166,14 @@ Namespace EDMComm
                         For i As Integer = 0 To got - 1
                             If m_Expected = 0 Then Exit For
                             If m_Expected = -1 AndAlso chunk(i) = 13 Then
-                                Dim text As Byte() = m_Buf.ToArray()
+                                Dim text As Byte() = CType(m_Buf.ToArray(GetType(Byte)), Byte())
                                 m_Buf.Clear()
                                 m_Expected = 0
                                 RaiseEvent NewPacket(text)
                             Else
                                 m_Buf.Add(chunk(i))
                                 If m_Expected > 0 AndAlso m_Buf.Count = m_Expected Then
-                                    Dim pkt As Byte() = m_Buf.ToArray()
+                                    Dim pkt As Byte() = CType(m_Buf.ToArray(GetType(Byte)), Byte())
                                     m_Buf.Clear()
                                     m_Expected = 0
                                     RaiseEvent NewPacket(pkt)
@@ -192,8 +192,12 @@ Namespace EDMComm
             If m_Ui Is Nothing Then
                 RaiseEvent StatusOut(msg)
             Else
-                m_Ui.Post(Sub(state) RaiseEvent StatusOut(msg), Nothing)
+                m_Ui.Post(AddressOf RaiseStatus, msg)
             End If
+        End Sub
+
+        Private Sub RaiseStatus(ByVal msg As Object)
+            RaiseEvent StatusOut(CStr(msg))
         End Sub
     End Class
 

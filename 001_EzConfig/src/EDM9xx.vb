@@ -388,11 +388,15 @@ Partial Public Class EDM9xx
 
                             ' Only the first five level calibration points per tank are converted,
                             ' and empty entries are skipped.
+                            ' The points are whole units, as the page shows them, so like the tank
+                            ' sizes they are rescaled by 10 when leaving or entering index 0.
+                            Dim pre As Integer = IIf(m_Cfg.units_idx = 0, 10, 1)
+                            Dim post As Integer = IIf(Value = 0, 10, 1)
                             For idx = 0 To 4
-                                If m_Cfg.lvl_rht(idx) IsNot Nothing Then m_Cfg.lvl_rht(idx).val = CDec(ConvertUnits(CInt(m_Cfg.lvl_rht(idx).val), m_Cfg.units_idx, Value))
-                                If m_Cfg.lvl_lft(idx) IsNot Nothing Then m_Cfg.lvl_lft(idx).val = CDec(ConvertUnits(CInt(m_Cfg.lvl_lft(idx).val), m_Cfg.units_idx, Value))
-                                If m_Cfg.lvl_lft_aux(idx) IsNot Nothing Then m_Cfg.lvl_lft_aux(idx).val = CDec(ConvertUnits(CInt(m_Cfg.lvl_lft_aux(idx).val), m_Cfg.units_idx, Value))
-                                If m_Cfg.lvl_rht_aux(idx) IsNot Nothing Then m_Cfg.lvl_rht_aux(idx).val = CDec(ConvertUnits(CInt(m_Cfg.lvl_rht_aux(idx).val), m_Cfg.units_idx, Value))
+                                If m_Cfg.lvl_rht(idx) IsNot Nothing Then m_Cfg.lvl_rht(idx).val = CDec(ConvertUnits(CInt(m_Cfg.lvl_rht(idx).val * pre), m_Cfg.units_idx, Value) / post)
+                                If m_Cfg.lvl_lft(idx) IsNot Nothing Then m_Cfg.lvl_lft(idx).val = CDec(ConvertUnits(CInt(m_Cfg.lvl_lft(idx).val * pre), m_Cfg.units_idx, Value) / post)
+                                If m_Cfg.lvl_lft_aux(idx) IsNot Nothing Then m_Cfg.lvl_lft_aux(idx).val = CDec(ConvertUnits(CInt(m_Cfg.lvl_lft_aux(idx).val * pre), m_Cfg.units_idx, Value) / post)
+                                If m_Cfg.lvl_rht_aux(idx) IsNot Nothing Then m_Cfg.lvl_rht_aux(idx).val = CDec(ConvertUnits(CInt(m_Cfg.lvl_rht_aux(idx).val * pre), m_Cfg.units_idx, Value) / post)
                             Next
                             ' Turbine and piston layouts keep the affected gauges at different
                             ' indices, so each list must be kept in step with its layout.

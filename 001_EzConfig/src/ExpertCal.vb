@@ -164,8 +164,8 @@ Public Class ExpertCal
         Catch ex As Exception
         End Try
         Try
-            ' The factory panel is shown for model 950 or with the CtlACTT debug flag. The serial
-            ' number, Clear All and datalog tools appear only with CtlACTT.
+            ' The factory panel is shown for model 950 or with the FACTORY_CALIBRATION debug flag.
+            ' The serial number, Clear All and datalog tools appear only with FACTORY_CALIBRATION.
             If ((EDM.ModelNumber = 950) Or (My.Settings.DebugLevel And DEBUG_FLAGS.FACTORY_CALIBRATION)) Then
                 CurOAT = EDM.GetOAT
                 OATUpDown.Value = CurOAT
@@ -305,7 +305,10 @@ Public Class ExpertCal
         OATTimer.Enabled = False
     End Sub
 
-    Private Sub OATUpDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OATUpDown.Click
+    Private Sub OATUpDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OATUpDown.Click, OATUpDown.ValueChanged
+        ' Mono's arrows raise no Click, so a change runs this too; a value already at CurOAT (set by
+        ' a load or refresh, or .NET's Click after the change) sends no step.
+        If OATUpDown.Value = CurOAT Then Return
         ' Only model 950 accepts OAT steps. On other models the value is put back to the last
         ' reading.
         If (EDM.ModelNumber <> 950) Then

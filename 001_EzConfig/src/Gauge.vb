@@ -94,11 +94,6 @@
         Catch
         End Try
 
-        ' These run after the turbine check and before the limit lookup below, so they only see a
-        ' limit passed to the constructor.
-        SetHiLimitReqd()
-        SetLoLimitReqd()
-
         If m_limit Is Nothing Then
             Try
                 m_limit = EDM.Limits(m_DispCfg.limit_idx)
@@ -107,6 +102,11 @@
                 Exit Sub
             End Try
         End If
+
+        ' These run after the turbine check and the limit lookup above, so they also see a limit
+        ' looked up for a gauge built without one.
+        SetHiLimitReqd()
+        SetLoLimitReqd()
 
         If m_Turbine Then
             ' Don't set gauge specific flags for turbine

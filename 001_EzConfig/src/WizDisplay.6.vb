@@ -447,6 +447,11 @@ Exit_Path:
                 ctl.Scales(0).Bands(i).StartValue = l(i) / places
                 ctl.Scales(0).Bands(i).StopValue = l(i + 1) / places
                 ctl.Scales(0).Bands(i).BackColor = ColorLookup(g.colors(i))
+                ' The zoomed gauge's band cache, which SetBands applies, follows it as on opening.
+                If ctl Is Gauge Then
+                    Bands(i) = ctl.Scales(0).Bands(i).StartValue
+                    GaugeColors(i) = ctl.Scales(0).Bands(i).BackColor
+                End If
             Next
             ctl.Scales(0).MinValue = l(0) / places
             ctl.Scales(0).MaxValue = l(l.RangeCnt - 1) / places

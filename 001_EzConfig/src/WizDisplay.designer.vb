@@ -1665,7 +1665,7 @@ Partial Public Class WizDisplay
         '
         Me.RPMMax.Increment = New Decimal(New Integer() {100, 0, 0, 0})
         Me.RPMMax.Location = New System.Drawing.Point(324, 192)
-        Me.RPMMax.Maximum = New Decimal(New Integer() {4000, 0, 0, 0})
+        Me.RPMMax.Maximum = New Decimal(New Integer() {4500, 0, 0, 0})
         Me.RPMMax.Minimum = New Decimal(New Integer() {0, 0, 0, 0})
         Me.RPMMax.Name = "RPMMax"
         Me.RPMMax.Size = New System.Drawing.Size(80, 20)

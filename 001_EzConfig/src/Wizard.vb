@@ -43,10 +43,14 @@ Public Class Wizard
             Dbg.Close()
             Dbg = Nothing
         End If
+        ' So do its other windows, shown or hidden (help, the calibration data).
+        For Each f As Form In New ArrayList(Application.OpenForms)
+            If f IsNot Me Then f.Close()
+        Next
     End Sub
 
     Private Sub AddPage(ByVal page As UserControl)
-        If page Is Nothing OrElse Controls.Contains(page) Then Return
+        If page Is Nothing Then Return
         page.Location = New Point(0, 0)
         page.Size = New Size(536, 304)
         page.Visible = False
@@ -92,10 +96,11 @@ Public Class Wizard
 
     Private Sub ShowPage(ByVal idx As Integer)
         PageIndex = idx
-        LoadPage(idx)
+        ' Shown before its loader runs: a control on a hidden page reads Visible False.
         For Each page As UserControl In Pages
             If page IsNot Nothing Then page.Visible = (page Is Pages(idx))
         Next
+        LoadPage(idx)
         EnableNavigation(True)
     End Sub
 

@@ -94,9 +94,9 @@ Public Class TimePicker
     End Function 'ValueString 
 
     ''' <summary>
-    ''' Takes a typed HH:mm or HH:mm:ss as the time of the date shown; like a clock time, Value then
-    ''' subtracts the wheel offset from it. On the 12-hour clock the shown half of the day is kept.
-    ''' Text that is not a time leaves Value as it was.
+    ''' Takes a typed HH:mm or HH:mm:ss as the time of the date shown: the offset becomes the clock
+    ''' time less the typed time, so Value is the typed time and runs on with the clock. On the
+    ''' 12-hour clock the shown half of the day is kept. Text that is not a time leaves Value as it was.
     ''' </summary>
     Private Sub SetValue(ByVal s As String)
         Dim parts() As String = s.Trim.Split(":"c)
@@ -106,10 +106,12 @@ Public Class TimePicker
         If parts.Length = 3 AndAlso Not Integer.TryParse(parts(2), ss) Then Exit Sub
         If m_12HourClock Then
             If hh < 1 OrElse hh > 12 Then Exit Sub
-            hh = (hh Mod 12) + If(Value.Hour >= 12, 12, 0)
+            hh = (hh Mod 12) + IIf(Value.Hour >= 12, 12, 0)
         End If
         If hh < 0 OrElse hh > 23 OrElse mm < 0 OrElse mm > 59 OrElse ss < 0 OrElse ss > 59 Then Exit Sub
-        m_Value = Value.Date.Add(New TimeSpan(hh, mm, ss))
+        Dim typed As DateTime = Value.Date.Add(New TimeSpan(hh, mm, ss))
+        m_Value = IIf(m_GMT, Now.ToUniversalTime, Now)
+        m_Offset = m_Value.Subtract(typed)
     End Sub 'SetValue 
 
     ''' <summary>

@@ -12,7 +12,7 @@ Public Class AlarmsTests
     ''' Connects (WizardTests.Connected) as a user does, not an automatic load (a DebugLevel with bit
     ''' 128 under a test runner's arguments would set AutoLoad), and steps on to the page at idx.
     ''' </summary>
-    Private Shared Function OnPage(ByVal idx As PN) As Global.EzConfig.Wizard
+    Friend Shared Function OnPage(ByVal idx As PN) As Global.EzConfig.Wizard
         Global.EzConfig.My.MySettings.Default.DebugLevel = 0
         Glb.AutoLoad = False
         Dim w As Global.EzConfig.Wizard = WizardTests.Connected()
@@ -42,6 +42,30 @@ Public Class AlarmsTests
             Assert.True(Glb.EDM.Open("COM1", 19200), Glb.EDM.Status)
             Assert.Equal(wanted, Glb.EDM.Cfg.low_rem)
             Assert.Equal(wanted, CInt(Glb.EDM.GetLowLimit(Glb.MFD_MAP_IDX.REM_MAP_IDX)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PagesReachedByNextShowWhatTheirLoadersShow()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = OnPage(PN.DISPLAY_CFG)
+            Dim display As Global.EzConfig.WizDisplay = Glb.Pages(PN.DISPLAY_CFG)
+            Assert.True(display.Gauge0.Visible)
+            Assert.False(display.NoGauge0.Visible)
+            w.btnNext.PerformClick()
+            Dim page As Global.EzConfig.WizAlarms = Glb.Pages(PN.ALARM_INFO)
+            Assert.True(Glb.EDM.Cfg.MAP_Enable)
+            Assert.True(page.lblMAP.Visible)
+            Assert.True(page.HiMAP.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LeavingTheAlarmsPageUntouchedKeepsTheDefaultGaugesLimits()
+        Using line As New EdmLine(True), w As Global.EzConfig.Wizard = OnPage(PN.ALARM_INFO)
+            ' The device holds no display configuration, so these are the program's default gauges.
+            Dim before As String = Glb.EDM.Limits(Glb.MFD_MAP_IDX.TIT_MAP_IDX).ToString()
+            w.btnNext.PerformClick()
+            Assert.Equal(before, Glb.EDM.Limits(Glb.MFD_MAP_IDX.TIT_MAP_IDX).ToString())
         End Using
     End Sub
 

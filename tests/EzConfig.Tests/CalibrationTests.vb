@@ -216,10 +216,12 @@ Public Class CalibrationTests
                 Dim cal As Global.EzConfig.ExpertCal = CalPage(0, True)
                 Assert.True(cal.FactoryPanel.Visible)
                 Assert.Equal(59D, cal.OATUpDown.Value)
-                cal.OATUpDown.Value = 60
-                Click(cal.OATUpDown)
+                ' The arrows, which raise no Click under Mono: one step each way.
+                cal.OATUpDown.UpButton()
                 Assert.Equal("60", line.State("oatref", "60"))
                 Assert.True(Glb.EDM.Cal.Changed)
+                cal.OATUpDown.DownButton()
+                Assert.Equal("59", line.State("oatref", "59"))
             Finally
                 CloseWizard()
             End Try
@@ -231,8 +233,7 @@ Public Class CalibrationTests
         Using line As New EdmLine(True)
             Try
                 Dim cal As Global.EzConfig.ExpertCal = CalPage(Global.EzConfig.Globals.DEBUG_FLAGS.FACTORY_CALIBRATION)
-                cal.OATUpDown.Value = 60
-                Click(cal.OATUpDown)
+                cal.OATUpDown.UpButton()
                 Assert.Equal(59D, cal.OATUpDown.Value)
                 Assert.Equal("59", line.State("oatref", "60"))
             Finally
@@ -244,9 +245,9 @@ Public Class CalibrationTests
     <Fact>
     Public Sub CalDataFormShowsTheCalibrationAndLeavesWithThePage()
         Using line As New EdmLine(True)
+            Dim cdf As Global.EzConfig.CalDataForm = Nothing
             Try
                 CalPage(Global.EzConfig.Globals.DEBUG_FLAGS.CALIBRATION_DISPLAY)
-                Dim cdf As Global.EzConfig.CalDataForm = Nothing
                 For Each f As Form In Application.OpenForms
                     If TypeOf f Is Global.EzConfig.CalDataForm Then cdf = f
                 Next
@@ -259,6 +260,8 @@ Public Class CalibrationTests
             Finally
                 CloseWizard()
             End Try
+            ' Closing the wizard closes the hidden window too, so the program can end.
+            Assert.True(cdf.IsDisposed)
         End Using
     End Sub
 End Class

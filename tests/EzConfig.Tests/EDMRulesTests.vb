@@ -21,35 +21,6 @@ Public Class EDMRulesTests
         Assert.True(EDM.LoadDefaults())
     End Sub
 
-    ' Answers every modal box that opens (Yes, or OK) until the returned timer is disposed.
-    Friend Shared Function AnswerYes() As Timer
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In New System.Collections.ArrayList(Application.OpenForms)
-                                   If f.Modal Then f.DialogResult = DialogResult.Yes
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
-    <Fact>
-    Public Sub ChangingFuelUnitsConvertsTheFuelGauges()
-        UseConfig(False)
-        EDM.Cfg.main_tank = 50
-        Dim rem_top As Short = EDM.Limits(MFD_MAP_IDX.REM_MAP_IDX)(2)
-        Using AnswerYes()
-            EDM.FuelUnitsIndex = 2      ' gallons (tenths) to liters
-        End Using
-        Assert.Equal(2, EDM.Cfg.units_idx)
-        Assert.Equal(CShort(rem_top * 0.37854), EDM.Limits(MFD_MAP_IDX.REM_MAP_IDX)(2))
-        Dim rem_gauge As DisplayCfgData = EDM.Gauges(MFD_MAP_IDX.REM_MAP_IDX).DispCfg
-        Assert.Equal(0, rem_gauge.dp_loc And 1)
-        Assert.Equal("LTR", System.Text.Encoding.ASCII.GetString(rem_gauge.units).Trim())
-        Assert.Equal(CShort(375 * 0.37854), EDM.Limits(MFD_MAP_IDX.LTL_MAP_IDX)(EDM.Limits(MFD_MAP_IDX.LTL_MAP_IDX).RangeCnt - 1))
-        Assert.Equal(189, EDM.MainTankSize)
-    End Sub
-
     <Fact>
     Public Sub SetHighLimitStoresTheLimitInGaugeAndConfiguration()
         UseConfig(False)

@@ -131,10 +131,28 @@ Public Class FuelTests
     Public Sub ChangingUnitsConvertsAndReloadsThePage()
         Using line As New EdmLine(True), a As New Answerer()
             Dim fuel As Global.EzConfig.WizFuel = FuelPage()
-            fuel.cboUnits.SelectedIndex = 2     ' liters
+            ' A level table up to 75 gallons, saved by Next and shown again by Back.
+            fuel.LTank.TankEnabled = True
+            fuel.LTank.Reading(0) = 100
+            fuel.LTank.Reading(1) = 300
+            fuel.LTank.Quantity(1) = 75
+            NextPage()
+            Global.EzConfig.My.MyProject.Forms.Wizard.btnPrev.PerformClick()
+            Assert.Equal(CInt(PN.FUEL_CFG), Glb.PageIndex)
+            Dim remaining As Global.EzConfig.LimitData = Glb.EDM.Limits(Glb.MFD_MAP_IDX.REM_MAP_IDX)
+            Dim level As Global.EzConfig.LimitData = Glb.EDM.Limits(Glb.MFD_MAP_IDX.LTL_MAP_IDX)
+            Dim rem_top As Short = remaining(remaining.RangeCnt - 1)
+            Dim level_top As Short = level(level.RangeCnt - 1)
+            fuel.cboUnits.SelectedIndex = 2     ' gallons (tenths) to liters
             Assert.Equal(2, Glb.EDM.Cfg.units_idx)
+            Assert.Equal(284.0, CDbl(fuel.LTank.Quantity(1)), 0)
             Assert.Equal(284D, fuel.MainSize.Value)     ' 75 gallons
             Assert.Equal("Ltrs", fuel.lblMain.Text)
+            Assert.Equal(CShort(rem_top * 0.37854), remaining(remaining.RangeCnt - 1))
+            Assert.Equal(CShort(level_top * 0.37854), level(level.RangeCnt - 1))
+            Dim rem_gauge As Global.EzConfig.DisplayCfgData = Glb.EDM.Gauges(Glb.MFD_MAP_IDX.REM_MAP_IDX).DispCfg
+            Assert.Equal(0, rem_gauge.dp_loc And 1)
+            Assert.Equal("LTR", System.Text.Encoding.ASCII.GetString(rem_gauge.units).Trim())
             Global.EzConfig.My.MyProject.Forms.Wizard.Close()
         End Using
     End Sub

@@ -111,17 +111,35 @@ Public Class ProbesLcdSaveTests
         End Using
     End Sub
 
+    Private Shared Sub Wait(ByVal ms As Integer)
+        Dim until As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do While DateTime.Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
     <Fact>
     Public Sub FinishSetsTheEdmClockToThePickersTime()
         Using line As New EdmLine(True), w As Global.EzConfig.Wizard = Connected()
             NextTo(w, PN.FINISH_UP)
             Dim save As Global.EzConfig.WizSave = Glb.Pages(PN.FINISH_UP)
             save.cbSetClock.Checked = True
-            Dim before As DateTime = save.TimePicker1.Value
+            Wait(1200)
+            ' A time six hours from the clock, typed into the box; Tab (here Finish) leaves it.
+            Dim typed As DateTime = DateTime.Today.AddHours((DateTime.Now.Hour + 6) Mod 24).AddMinutes(30)
+            Dim box As Control = save.TimePicker1.Controls(0)
+            box.Focus()
+            box.Text = typed.ToString("HH:mm")
+            w.btnFinish.Focus()
+            Dim left As DateTime = DateTime.Now
+            Wait(1500)
+            Assert.Equal(typed.ToString("HH:mm"), save.TimePicker1.Text)
             w.btnFinish.PerformClick()
             Assert.Equal("Configuration saved to the EDM", w.StatusBar1.Text)
+            ' The clock runs on from the typed time while the configuration is saved.
             Dim clock As DateTime = DateTime.ParseExact(line.State("clock", "?"), "MMddyyHHmmss", CultureInfo.InvariantCulture)
-            Assert.InRange(clock, before.AddSeconds(2), save.TimePicker1.Value.AddSeconds(4))
+            Assert.InRange(clock, typed.AddSeconds(1), typed.Add(DateTime.Now - left).AddSeconds(1))
         End Using
     End Sub
 

@@ -1,13 +1,4 @@
 Public Class ResourceTests
-    ' Each of these reads pictures, icons or texts from its embedded resources while it is built;
-    ' a missing resource set makes the constructor throw.
-    <Fact>
-    Public Sub PagesReadingResourcesConstruct()
-        For Each t As Type In New Type() {GetType(WizWelcome), GetType(WizSave), GetType(WizProbes), GetType(WizFuel), GetType(WizAlarms), GetType(HelpForm), GetType(CalDataForm)}
-            CType(Activator.CreateInstance(t), IDisposable).Dispose()
-        Next
-    End Sub
-
     ' The connect page loads PlugAni2.gif from the working directory when it is shown.
     <Fact>
     Public Sub ConnectPageLoadsPlugPictureFromProgramFolder()

@@ -123,6 +123,48 @@ Public Class WizDisplayTests
         End Using
     End Sub
 
+    ''' <summary>The display page reached by Next from the start, on the device stand-in.</summary>
+    Private Shared Function DisplayPage() As Global.EzConfig.WizDisplay
+        AlarmsTests.OnPage(Glb.PageNames.DISPLAY_CFG)
+        Return Glb.Pages(Glb.PageNames.DISPLAY_CFG)
+    End Function
+
+    Private Shared Sub DoubleClick(ByVal c As Control)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub AnRPMAlarmAtItsHighestRaisesTheMaximumAboveIt()
+        Using line As New EdmLine(True)
+            Dim page As Global.EzConfig.WizDisplay = DisplayPage()
+            DoubleClick(page.RPM)
+            page.RPMHiAlarm.Value = page.RPMHiAlarm.Maximum
+            Assert.Equal(page.RPMHiAlarm.Maximum + 100D, page.RPMMax.Value)
+            page.btnPreviewRPM.PerformClick()
+            page.RPMUnzoom.PerformClick()
+            Dim l As Short() = Limits(9)
+            Assert.Equal(CShort(page.RPMHiAlarm.Maximum), l(l.Length - 2))
+            Assert.Equal(CShort(page.RPMMax.Value), l(l.Length - 1))
+            Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheZoomsDefaultsAreWhatAcceptStores()
+        Using line As New EdmLine(True)
+            Dim page As Global.EzConfig.WizDisplay = DisplayPage()
+            Dim defaults As Short() = Limits(1)
+            DoubleClick(page.Gauge1)
+            page.Band2.Value += 10
+            page.btnGaugeDefaults.PerformClick()
+            page.btnPreview.PerformClick()
+            page.Unzoom.PerformClick()
+            Assert.Equal(defaults, Limits(1))
+            Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub TheMAPDefaultsButtonRestoresTheDefaults()
         Using h As New Host()

@@ -76,6 +76,7 @@ Public Class WizardTests
             Dim map() As Byte = CType(Glb.EDM.GaugeMap.Clone(), Byte())
             Assert.True(w.SaveConfiguration(fname))
             probes.cbOilP.Checked = Not probes.cbOilP.Checked
+            Glb.EDM.Cfg.ShowStats = Not Glb.EDM.Cfg.ShowStats
             Glb.EDM.SetGauge(map(0) Xor 1, 0)
             Assert.True(w.OpenConfiguration(fname))
             Assert.Equal(cfg, Glb.EDM.Cfg.ToString())
@@ -112,6 +113,16 @@ Public Class WizardTests
         Assert.Contains("EDM Configuration Report", text)
         Assert.Contains("SN:", text)
         Assert.Contains(Glb.EDM.SerialNumber.ToString(), text)
+    End Sub
+
+    <Fact>
+    Public Sub ExitClosesTheHelpWindowToo()
+        Using line As New EdmLine(False), w As Global.EzConfig.Wizard = ShowWizard()
+            w.mnuHelp.PerformClick()
+            Assert.True(Glb.Help.Visible)
+            w.mnuExit.PerformClick()
+            Assert.Equal(0, Application.OpenForms.Count)
+        End Using
     End Sub
 
     <Fact>
