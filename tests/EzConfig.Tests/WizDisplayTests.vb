@@ -38,8 +38,7 @@ Public Class WizDisplayTests
         End Function
 
         Public Sub DoubleClick(ByVal name As String)
-            GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Ctl(name), New Object() {EventArgs.Empty})
-            Application.DoEvents()
+            WizDisplayTests.DoubleClick(CType(Ctl(name), Control))
         End Sub
 
         Public Sub Click(ByVal name As String)
