@@ -305,15 +305,19 @@ Partial Public Class EDM9xx
     ''' <summary>
     ''' Converts a fuel gauge's limits to other fuel units. Index 0 values are held in tenths and
     ''' the others whole, which the ConvertUnits multipliers already allow for, so the decimal bit
-    ''' of dp_loc follows the new index. The unit text becomes the new fuel flow or quantity unit;
-    ''' FuelUnitsIndex then gives the MPG gauge its own label, units and flags.
+    ''' of dp_loc follows the new index. The unit text becomes the new fuel flow, MPG_Strs or
+    ''' quantity unit; FuelUnitsIndex then gives the MPG gauge its own label and flags. A gauge
+    ''' that is not one of the fuel gauges FuelUnitsIndex lists is left as it is.
     ''' </summary>
     Private Sub ConvertGaugeUnits(ByVal g As Gauge, ByVal from_units As Int32, ByVal to_units As Int32)
         Dim ff_idx As Integer = IIf(TurbineMode(), TURB_DATA.FUEL_FLOW_IDX, MFD_MAP_IDX.FF_MAP_IDX)
+        Dim mpg_idx As Integer = IIf(TurbineMode(), TURB_DATA.MPG_IDX, MFD_MAP_IDX.MPG_MAP_IDX)
+        Dim fuel_idx() As Integer = IIf(TurbineMode(), New Integer() {3, 6, 7, 8, 15, 16, 17, 19}, New Integer() {7, 12, 13, 18, 21, 23, 24, 25})
 
+        If Array.IndexOf(fuel_idx, CInt(g.DispCfg.limit_idx)) < 0 Then Return
         ConvertRangeData(m_Limits(g.DispCfg.limit_idx), from_units, to_units)
         g.DispCfg.dp_loc = (g.DispCfg.dp_loc And &HFE) Or IIf(to_units = 0, 1, 0)
-        g.DispCfg.SetUnits(IIf(g.DispCfg.limit_idx = ff_idx, FuelFlowUnits(to_units), FuelUnits(to_units)))
+        g.DispCfg.SetUnits(IIf(g.DispCfg.limit_idx = ff_idx, FuelFlowUnits(to_units), IIf(g.DispCfg.limit_idx = mpg_idx, Globals.MPG_Strs(to_units), FuelUnits(to_units))))
     End Sub
 
     ''' <summary>

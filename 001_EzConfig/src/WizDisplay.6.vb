@@ -456,7 +456,9 @@ Exit_Path:
             ctl.Scales(0).MinValue = l(0) / places
             ctl.Scales(0).MaxValue = l(l.RangeCnt - 1) / places
             ctl.Text = GetUnits(g.data_idx)
-            If g.label IsNot Nothing Then ctl.Captions(0).Text = GetFuelLabel(g)
+            ' A gauge read from the EDM has no label; it is named from its limit index.
+            If g.label = "" Then g.label = Globals.GetLabel(g.limit_idx)
+            ctl.Captions(0).Text = GetFuelLabel(g)
             ' Loading data, so SmoothScale shows no scale change message.
             m_LoadingData = True
             SmoothScale(ctl, g)

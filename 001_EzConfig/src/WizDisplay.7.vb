@@ -666,7 +666,8 @@ Partial Public Class WizDisplay
             ctl.Scales(0).Annulars(i).BackColor = Globals.ColorLookup(g.colors(i))
         Next
         ctl.Scales(0).Needles(0).Value = ctl.Scales(0).MinValue
-        If g.label IsNot Nothing Then ctl.Captions(0).Text = g.label
+        If g.label = "" Then g.label = Globals.GetLabel(g.limit_idx)
+        ctl.Captions(0).Text = g.label
     End Sub
 
 #End Region

@@ -17,7 +17,7 @@ Public Class FuelTests
     End Function
 
     ' Answers every modal box that opens (Yes, or OK) and counts them, until disposed.
-    Private Class Answerer
+    Friend Class Answerer
         Implements IDisposable
         Public Boxes As Integer
         Private ReadOnly m_Timer As New Timer With {.Interval = 50}

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Linq
 Imports System.Reflection
 Imports System.Xml.Serialization
 Imports Xunit
@@ -161,6 +162,44 @@ Public Class WizDisplayTests
             page.Unzoom.PerformClick()
             Assert.Equal(defaults, Limits(1))
             Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AGaugePlacedOverOneReadFromTheEDMTakesItsPlace()
+        Using line As New EdmLine(True), a As New FuelTests.Answerer()
+            Dim page As Global.EzConfig.WizDisplay = DisplayPage()
+            Dim old As String = Glb.GetLabel(Glb.EDM.GaugeMap(0))
+            page.lbGauges.SelectedItem = "IAT"
+            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(page.Gauge0, New Object() {EventArgs.Empty})
+            Assert.Equal(CByte(Glb.MFD_MAP_IDX.IAT_MAP_IDX), Glb.EDM.GaugeMap(0))
+            Assert.Equal("IAT", page.Gauge0.Captions(0).Text)
+            Assert.Contains(old, page.lbGauges.Items.Cast(Of String)())
+            Assert.DoesNotContain("IAT", page.lbGauges.Items.Cast(Of String)())
+            Global.EzConfig.My.MyProject.Forms.Wizard.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DefaultGaugesInLitersConvertOnlyTheFuelGauges()
+        Using line As New EdmLine(True), a As New FuelTests.Answerer()
+            Dim page As Global.EzConfig.WizDisplay = DisplayPage()
+            Dim rpm As String = Glb.EDM.Limits(Glb.MFD_MAP_IDX.RPM_MAP_IDX).ToString()
+            Dim cht As String = Glb.EDM.Limits(Glb.MFD_MAP_IDX.CHT_MAP_IDX).ToString()
+            Dim w As Global.EzConfig.Wizard = Global.EzConfig.My.MyProject.Forms.Wizard
+            Do While Glb.PageIndex < Glb.PageNames.FUEL_CFG
+                w.btnNext.PerformClick()
+            Loop
+            CType(Glb.Pages(Glb.PageNames.FUEL_CFG), Global.EzConfig.WizFuel).cboUnits.SelectedIndex = 2     ' liters
+            Dim flow As String = Glb.EDM.Limits(Glb.MFD_MAP_IDX.FF_MAP_IDX).ToString()
+            Do While Glb.PageIndex > Glb.PageNames.DISPLAY_CFG
+                w.btnPrev.PerformClick()
+            Loop
+            page.btnDefaults.PerformClick()
+            Assert.Equal(rpm, Glb.EDM.Limits(Glb.MFD_MAP_IDX.RPM_MAP_IDX).ToString())
+            Assert.Equal(cht, Glb.EDM.Limits(Glb.MFD_MAP_IDX.CHT_MAP_IDX).ToString())
+            Assert.Equal(flow, Glb.EDM.Limits(Glb.MFD_MAP_IDX.FF_MAP_IDX).ToString())
+            w.Close()
         End Using
     End Sub
 
