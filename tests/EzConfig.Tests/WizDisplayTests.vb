@@ -39,7 +39,7 @@ Public Class WizDisplayTests
         End Function
 
         Public Sub DoubleClick(ByVal name As String)
-            WizDisplayTests.DoubleClick(CType(Ctl(name), Control))
+            WizDisplayTests.Raise(CType(Ctl(name), Control), "OnDoubleClick")
         End Sub
 
         Public Sub Click(ByVal name As String)
@@ -129,8 +129,9 @@ Public Class WizDisplayTests
         Return Glb.Pages(Glb.PageNames.DISPLAY_CFG)
     End Function
 
-    Private Shared Sub DoubleClick(ByVal c As Control)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
+    ''' <summary>Raises a control's event as the mouse does, by its On... method (OnClick, OnDoubleClick).</summary>
+    Private Shared Sub Raise(ByVal c As Control, ByVal method As String)
+        GetType(Control).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, New Object() {EventArgs.Empty})
         Application.DoEvents()
     End Sub
 
@@ -138,7 +139,7 @@ Public Class WizDisplayTests
     Public Sub AnRPMAlarmAtItsHighestRaisesTheMaximumAboveIt()
         Using line As New EdmLine(True)
             Dim page As Global.EzConfig.WizDisplay = DisplayPage()
-            DoubleClick(page.RPM)
+            Raise(page.RPM, "OnDoubleClick")
             page.RPMHiAlarm.Value = page.RPMHiAlarm.Maximum
             Assert.Equal(page.RPMHiAlarm.Maximum + 100D, page.RPMMax.Value)
             page.btnPreviewRPM.PerformClick()
@@ -155,7 +156,7 @@ Public Class WizDisplayTests
         Using line As New EdmLine(True)
             Dim page As Global.EzConfig.WizDisplay = DisplayPage()
             Dim defaults As Short() = Limits(1)
-            DoubleClick(page.Gauge1)
+            Raise(page.Gauge1, "OnDoubleClick")
             page.Band2.Value += 10
             page.btnGaugeDefaults.PerformClick()
             page.btnPreview.PerformClick()
@@ -171,7 +172,7 @@ Public Class WizDisplayTests
             Dim page As Global.EzConfig.WizDisplay = DisplayPage()
             Dim old As String = Glb.GetLabel(Glb.EDM.GaugeMap(0))
             page.lbGauges.SelectedItem = "IAT"
-            GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(page.Gauge0, New Object() {EventArgs.Empty})
+            Raise(page.Gauge0, "OnClick")
             Assert.Equal(CByte(Glb.MFD_MAP_IDX.IAT_MAP_IDX), Glb.EDM.GaugeMap(0))
             Assert.Equal("IAT", page.Gauge0.Captions(0).Text)
             Assert.Contains(old, page.lbGauges.Items.Cast(Of String)())
