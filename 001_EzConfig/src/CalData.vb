@@ -148,8 +148,8 @@ Option Explicit On
     End Sub
 
     Public Sub ToBytes(ByRef data() As Byte)
-        ' Copies only bytes 0 to 19 (words 0 to 9), and data must hold at least 20 bytes.
-        Array.Copy(m_Data, data, 20)
+        ' Copies the whole block, or as much of it as data can hold.
+        Array.Copy(m_Data, data, Math.Min(m_Data.Length, data.Length))
     End Sub
     Public Overloads Overrides Function ToString() As String
         Dim ret As String = ""
