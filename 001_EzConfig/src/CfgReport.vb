@@ -131,7 +131,7 @@ Public Class CfgReport
             ' Start with Engine config
             '
             Me.FontBold = True : Me.FontName = TitleFont
-            s &= vbCrLf & "Engine Probes & Options" & vbCrLf & vbCrLf
+            s = vbCrLf & "Engine Probes & Options" & vbCrLf & vbCrLf
             disp_str(s, JUST_MODE.LEFT, ColLeft, ColRight, 721, 282)
             Me.FontName = MonoFont : Me.FontBold = False
             s = FormatCfgData()
@@ -408,7 +408,7 @@ Public Class CfgReport
                 s &= "High Ng alarm:    " & (EDM.Cfg.Ng_hi_lim / 10).ToString("F", nfi) & vbCrLf
                 s &= "Low Ng alarm:     " & (EDM.Cfg.Ng_lo_lim / 10).ToString("F", nfi) & vbCrLf
             End If
-            If EDM.Cfg.Np_Enable Then s &= "High Np alarm:    " & EDM.Cfg.Np_lim & " RPM"
+            If EDM.Cfg.Np_Enable Then s &= "High Np alarm:    " & EDM.Cfg.Np_lim & " RPM" & vbCrLf
         Else
             If EDM.Cfg.RPM_Enable Then s &= "High RPM alarm:   " & EDM.Cfg.rpm_lim & " RPM" & vbCrLf
             If EDM.Cfg.MAP_Enable Then s &= "High MAP alarm    " & (EDM.Cfg.map_lim / 10).ToString("F", nfi) & " In. Hg. abs." & vbCrLf
