@@ -345,8 +345,8 @@ Public Class ExpertCal
     Private Sub tbSerialNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tbSerialNo.KeyPress
         Try
             If (Char.IsDigit(e.KeyChar)) Then
-                ' This tests the text before the typed digit is added.
-                If (Val(tbSerialNo.Text) > 32767) Then
+                ' This tests the text as it will be once the typed digit is added.
+                If (Val(tbSerialNo.Text.Remove(tbSerialNo.SelectionStart, tbSerialNo.SelectionLength).Insert(tbSerialNo.SelectionStart, e.KeyChar)) > 32767) Then
                     MessageBox.Show("Serial number must be less than 32768", "Invalid Serial Number", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1)
                     tbSerialNo.Text = "0"
                     e.Handled = True
@@ -374,15 +374,16 @@ Public Class ExpertCal
 
     Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAll.Click
         If MsgBox("Clear all aircraft specific settings?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
-            EnableNavigation(True)
+            EnableNavigation(False)
             Try
                 ' Aircraft settings are reset and saved before the datalog is erased.
                 EDM.Cfg.AC_Type = ""
                 If EDM.SetSN("0") Then EDM.Cal.SetSN("0")
                 EDM.Cfg.tail_no = ""
                 EDM.LoadDfltDisplay()
-                EDM.SaveAll()
-                btnEraseDatalog_Click(sender, e)
+                If EDM.SaveAll() Then
+                    btnEraseDatalog_Click(sender, e)
+                End If
             Catch ex As Exception
                 DbgOut(ex.ToString)
             End Try
@@ -420,6 +421,7 @@ Public Class ExpertCal
         Me.Enabled = False
         Me.Cursor = Cursors.WaitCursor
         PCal.ShowDialog(Me)
+        PCal.Dispose()
         ' The pressure dialog may leave the link closed. It is reopened here to read the new
         ' calibration.
         If Not EDM.IsOpen Then
@@ -456,8 +458,10 @@ Public Class ExpertCal
     ''' </summary>
     Public Function DoOATAutoCal(ByVal CurTemp As Integer) As Boolean
         Dim CalEndtime As Date = Now.AddSeconds(120)
+        Dim TimerWasOn As Boolean = OATTimer.Enabled
 
         CalibratingOAT = True
+        CalOKCnt = 0
         OATTimer.Enabled = False
         StatusOut("Calibrating OAT to " & clOAT)
         ' The periodic OAT refresh is stopped above so it does not read or change OATUpDown during
@@ -467,9 +471,11 @@ Public Class ExpertCal
             OATUpDown.Value = CurOAT
             ChangingOAT = True
             If (CurOAT < CurTemp) Then
+                CalOKCnt = 0
                 EDM.SetOATUp()
                 StatusOut("Adjusting OAT Up")
             ElseIf (CurOAT > CurTemp) Then
+                CalOKCnt = 0
                 EDM.SetOATDown()
                 StatusOut("Adjusting OAT Down")
             Else
@@ -483,9 +489,13 @@ Public Class ExpertCal
             System.Threading.Thread.Sleep(2000)
             If (Now > CalEndtime) Then
                 StatusOut("Calibration failed!")
+                ChangingOAT = False
+                OATTimer.Enabled = TimerWasOn
                 Return False
             End If
         End While
+        ChangingOAT = False
+        OATTimer.Enabled = TimerWasOn
         StatusOut("Calibration complete")
         Return True
     End Function
