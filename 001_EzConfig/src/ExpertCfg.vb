@@ -816,10 +816,10 @@ Public Class ExpertCfg
             'vacuum for 5
             If FPReadingIsF < 3 And fpval > 2 AndAlso FPReadingIsF > 0 Then
                 For ptr = 0 To FPLimits.RangeCnt - 1
-                    ' Limits are rescaled by 10 with rounding: 147 becomes (147 + 5) / 10 = 15.2,
-                    ' which CShort rounds to 15. The decimal flag in bit 0 of dp_loc is cleared so
+                    ' Limits are rescaled by 10 with rounding: 147 becomes (147 + 5) \ 10 = 15.
+                    ' The decimal flag in bit 0 of dp_loc is cleared so
                     ' the display stays consistent.
-                    FPLimits(ptr) = CShort((FPLimits(ptr) + 5) / 10)
+                    FPLimits(ptr) = CShort((FPLimits(ptr) + 5) \ 10)
                 Next ptr
                 gauge8.DispCfg.dp_loc = gauge8.DispCfg.dp_loc And Not 1
                 EDM.DisplayChanged = True
