@@ -303,6 +303,7 @@
                     m_limit(i + 1) = m_limit(i)
                     m_limit(i) = short_buffer
                     str &= "RANGE DATA ERROR - Sorting" & vbCr
+                    i = -1
                 End If
             Next
             ' Bands lie between adjacent points, so only the first RangeCnt - 1 colors are
@@ -483,6 +484,7 @@
                             m_limit(i + 1) = m_limit(i)
                             m_limit(i) = short_buffer
                             str &= "RANGE DATA ERROR - Sorting" & vbCrLf
+                            i = -1
                         End If
                     Next
                     For i = 0 To m_limit.RangeCnt - 2
