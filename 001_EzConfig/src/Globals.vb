@@ -1524,7 +1524,7 @@ Module Globals
                 Case EngArg.OilPressure
                     Return EDM.Cfg.OILP_Lo_Primary '  13.
                 Case EngArg.FuelFlow
-                    Return EDM.Cfg.FP_LO_Primary '  4.
+                    Return EDM.Cfg.FFLW_Primary '  4.
                 Case Else
                     Return False
             End Select
@@ -1763,7 +1763,7 @@ Module Globals
         inx = Index
         ' Reads four bytes, high byte first, starting at Index, so Data must hold Index + 3.
         ' Example: &H00, &H01, &H02, &H03 gives 66051.
-        value = (((Data(inx) * 256) + Data(inx + 1)) * 256 + Data(inx + 2)) * 256 + Data(inx + 3)
+        value = (((CLng(Data(inx)) * 256) + Data(inx + 1)) * 256 + Data(inx + 2)) * 256 + Data(inx + 3)
         Return value
     End Function
 
@@ -1966,6 +1966,8 @@ Module Globals
                 ' returns here with its scale untouched.
                 If g.DispCfg.data_idx = 5 Or g.DispCfg.data_idx = 12 Then
                     l = EDM.Limits(g.DispCfg.limit_idx)
+                    step_val = CInt(GetLimitStep(g.DispCfg.data_idx))
+                    round_val = (step_val + 1) \ 2
                 Else
                     Return
                 End If

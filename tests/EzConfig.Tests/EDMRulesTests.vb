@@ -69,6 +69,13 @@ Public Class EDMRulesTests
         For idx As Byte = 0 To EDM9xx.GaugeMax - 1
             If LowLimitRequired(idx) Then Assert.True(EDM.SetLowLimit(idx, EDM.GetLowLimit(idx), False), TURB_LBL(idx))
         Next
+        ' Switching the engine temperatures to Fahrenheit converts the ITT markings: 870 C becomes 1600 F.
+        EDM.Cfg.EGT_Is_F = False
+        Assert.True(EDM.LoadDefaults())
+        Using New FuelTests.Answerer()
+            EDM.EGT_in_F = True
+        End Using
+        Assert.Equal(1600S, EDM.Limits(TURB_DATA.ITT_IDX)(3))
     End Sub
 
 End Class
