@@ -107,10 +107,10 @@
         Try
             data(CByte(LimitArgs.RangeCnt)) = CByte(RangeCnt)
             For i = 0 To 5
-                hi = CInt(RangeData(i)) >> 8      ' Reduce to 8 bits
+                hi = (CInt(RangeData(i)) >> 8) And 255      ' Reduce to 8 bits
                 lo = RangeData(i) And 255
-                ' Any negative value gets high byte 255. For example, 1000 gives 3, 232 and -2
-                ' gives 255, 254.
+                ' The high byte is the upper 8 bits of the two's-complement value. For example,
+                ' 1000 gives 3, 232 and -2 gives 255, 254.
                 If hi < 0 Then hi = 255
                 data((i * 2) + 1) = CByte(hi)       ' Convert to bytes
                 data((i * 2) + 2) = CByte(lo)
