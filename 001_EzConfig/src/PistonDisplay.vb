@@ -109,7 +109,7 @@
             Limits(5) = New LimitData(3, 0, 500, 700, 0, 0, 0)        ' DIF
             Limits(9) = New LimitData(4, 250, 450, 475, 500, 0, 0)        ' HCHT
             Limits(16) = New LimitData(4, 100, 100, 230, 250, 0, 0)        ' OIL-T
-            Limits(6) = New LimitData(4, 825, 1550, 1650, 1700, 0, 0)        ' EGT
+            Limits(6) = New LimitData(4, 850, 1550, 1650, 1700, 0, 0)        ' EGT
             Limits(20) = New LimitData(4, 850, 1550, 1650, 1700, 0, 0)        ' Tit
 
         End Try
