@@ -101,7 +101,7 @@ Public Class PressureCal
 
             ' The baseline is sent in tenths, e.g. 29.9 as 299. A False result shows no message
             ' and the form still closes.
-            If EDM.CalibrateMAP(Convert.ToInt32(MAPSetting.Value * 10)) Then
+            If EDM.CalibrateMAP(Convert.ToInt32(If(TurbineMode(), TRQSetting.Value, MAPSetting.Value) * 10)) Then
                 System.Threading.Thread.Sleep(4000)
                 EDM.Close()
                 msg = "Calibration done"
