@@ -84,6 +84,7 @@ Module ScaleUtils
             ' CInt rounds to nearest, so a span of 47 with step 5 gives 9; the check below raises
             ' it to 10.
             majors = CInt(Range / favored_major)
+            needs_rounding = ((Range Mod favored_major <> 0))
 
             'Handle rounding
             If needs_rounding Then
