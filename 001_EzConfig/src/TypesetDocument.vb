@@ -26,7 +26,7 @@ Public Class TypesetDocument
     Private Const POINTS_PER_INCH As Single = 72.27F
     Private Const CM_PER_INCH As Single = 2.54F
     Private Const MM_PER_INCH As Single = 25.4F
-    Private Const TWIPS_PER_INCH As Single = 1445.0F
+    Private Const TWIPS_PER_INCH As Single = 1440.0F
 
     Private Prt As PrinterSettings
     Private PrintFont As New MyFont
@@ -141,7 +141,9 @@ Public Class TypesetDocument
                         If Strikeout Then
                             Style += FontStyle.Strikeout
                         End If
+                        Dim oldFont As Font = m_Font
                         m_Font = New Font(m_Family, m_Size, m_Style)
+                        If Not IsNothing(oldFont) Then oldFont.Dispose()
                         ' This must follow the Style assignments above, because the Style setter
                         ' raises the rebuild flag again on every call.
                         m_NeedNewFont = False
@@ -525,7 +527,7 @@ Public Class TypesetDocument
         Set(ByVal Value As Boolean)
             m_Abort = Value
             ' This needs the args saved by OnPrintPage, which are Nothing before the first page.
-            m_PrintPageEventArgs.Cancel() = True
+            m_PrintPageEventArgs.Cancel() = Value
         End Set
     End Property
     Public Property SpoolCnt() As Integer
@@ -541,12 +543,12 @@ Public Class TypesetDocument
 
     Public ReadOnly Property PageImageHeight() As Single
         Get
-            Return ToUnits(m_PageBounds.Height - TopMargin - BottomMargin)
+            Return ToUnits(m_PageBounds.Height - m_TMargin - m_BMargin)
         End Get
     End Property
     Public ReadOnly Property PageImageWidth() As Single
         Get
-            Return ToUnits(m_PageBounds.Width - RightMargin - LeftMargin)
+            Return ToUnits(m_PageBounds.Width - m_RMargin - m_LMargin)
         End Get
     End Property
 
@@ -614,7 +616,7 @@ Public Class TypesetDocument
         If IsNothing(LineColor) Then
             LineColor = ColorTranslator.ToOle(m_fgColor)
         End If
-        If Not IsNothing(FillColor) Then
+        If FillColor <> 0 Then
             Dim BGColor As Integer = ColorTranslator.ToOle(m_fillColor)
             m_fillColor = ColorTranslator.FromOle(FillColor)
             NFillflag = True
@@ -622,10 +624,13 @@ Public Class TypesetDocument
         Dim backColor As New SolidBrush(ColorTranslator.FromOle(LineColor))
 
         If NFillflag Then
-            m_gdiPage.FillRectangle(backColor, ToPrtUnits(UX), ToPrtUnits(UY), ToPrtUnits(LX - UX), ToPrtUnits(LY - UY))
+            Using fillBrush As New SolidBrush(m_fillColor)
+                m_gdiPage.FillRectangle(fillBrush, ToPrtUnits(UX), ToPrtUnits(UY), ToPrtUnits(LX - UX), ToPrtUnits(LY - UY))
+            End Using
         Else
             m_gdiPage.FillRectangle(backColor, ToPrtUnits(UX), ToPrtUnits(UY), ToPrtUnits(LX - UX), ToPrtUnits(LY - UY))
         End If
+        backColor.Dispose()
         ' now set C with new values
         m_C.X = ToPrtUnits(LX)
         m_C.Y = ToPrtUnits(LY)
@@ -699,6 +704,7 @@ Public Class TypesetDocument
         ' restore the original anchor point;
         m_C.X = aX
         m_C.Y = aY
+        bgColor.Dispose()
         fgColor = SaveColor
         data_set = True
     End Sub
@@ -860,6 +866,7 @@ Public Class TypesetDocument
         backColor = New SolidBrush(sColor)
 
         m_gdiPage.FillRectangle(backColor, m_C.X, m_C.Y, ToPrtUnits(Wide), ToPrtUnits(High))
+        backColor.Dispose()
         m_C.X = m_C.X + ToPrtUnits(Wide)
         m_C.Y = m_C.Y + ToPrtUnits(High)
         data_set = True
@@ -898,8 +905,8 @@ Public Class TypesetDocument
 
         ' No JUST_MODE member is 0, so an omitted mode always falls back to LEFT.
         If Mode = Nothing Then Mode = JUST_MODE.LEFT
-        If LM < 0 Then LM = IIf(Mode = JUST_MODE.LEFT, GetCurrentX, ToUnits(m_LMargin))
-        If RM < 0 Then RM = ToUnits(REdge)
+        If LM < 0 Then LM = IIf(Mode = JUST_MODE.LEFT, GetCurrentX, 0)
+        If RM < 0 Then RM = ToUnits(REdge - m_LMargin)
 
         'If the parameter isn't set to a valid value,
         'use the global default.
@@ -947,9 +954,10 @@ Public Class TypesetDocument
                     m_gdiPage.DrawString(cLeft, PrintFont.Font, backColor, m_C.X, m_C.Y)
             End Select
             m_C.Y = ssY
-            m_C.X = xLM + wid
+            m_C.X = xLM + ToPrtUnits(wid)
             data_set = True
         End If
+        backColor.Dispose()
         Font(OrgFont)
         PrintFont.Size = OrgFontSize
         ' cText was passed ByRef to FitText and now holds only the text that did not fit, so True
@@ -980,6 +988,7 @@ Public Class TypesetDocument
         If Not IsNothing(NewFont) Then
             PrintFont.Family = New FontFamily(NewFont)
         End If
+        If IsNothing(PrintFont.Family) Then Return PrintFont.Font.Name
         Return PrintFont.Family.Name
     End Function
 
@@ -999,8 +1008,8 @@ Public Class TypesetDocument
         ' take effect through DefaultPageSettings.
         m_LMargin = e.MarginBounds.Left
         m_TMargin = e.MarginBounds.Top
-        m_RMargin = e.MarginBounds.Right - e.MarginBounds.Size.Width
-        m_BMargin = e.MarginBounds.Bottom - e.MarginBounds.Size.Height
+        m_RMargin = e.PageBounds.Width - e.MarginBounds.Right
+        m_BMargin = e.PageBounds.Height - e.MarginBounds.Bottom
         m_PageBounds = e.PageBounds
         m_PageSettngs = e.PageSettings
 
@@ -1021,6 +1030,7 @@ Public Class TypesetDocument
         REdge = e.PageBounds.Width - m_RMargin
         BEdge = e.PageBounds.Height - m_BMargin
         PagesSet = PagesSet + 1
+        MyBase.OnPrintPage(e)
 
     End Sub
     ''' <summary>
@@ -1029,22 +1039,23 @@ Public Class TypesetDocument
     ''' </summary>
     Public Function DrawImage(ByVal img As Image, Optional x As Single = -1, Optional y As Single = -1, Optional x_size As Single = -1, Optional y_size As Single = -1) As Boolean
         Try
-            If x < 0 Then x = m_C.X
-            If y < 0 Then y = m_C.Y
+            If x < 0 Then x = ToUnits(m_C.X)
+            If y < 0 Then y = ToUnits(m_C.Y)
             If x_size < 0 Then x_size = img.Width
             If y_size < 0 Then y_size = img.Height
             m_gdiPage.DrawImage(img, ToPrtUnits(x), ToPrtUnits(y), ToPrtUnits(x_size), ToPrtUnits(y_size))
         Catch ex As Exception
             Return False
         End Try
-        m_C.X += x_size
-        m_C.Y += y_size
+        m_C.X += ToPrtUnits(x_size)
+        m_C.Y += ToPrtUnits(y_size)
         Return True
     End Function
     Public Function DrawImage(ByVal filename As String, Optional x As Single = -1, Optional y As Single = -1, Optional x_size As Single = -1, Optional y_size As Single = -1) As Boolean
         Try
-            Dim fileImage As Image = Image.FromFile(filename)
-            DrawImage(fileImage, x, y, x_size, y_size)
+            Using fileImage As Image = Image.FromFile(filename)
+                If Not DrawImage(fileImage, x, y, x_size, y_size) Then Return False
+            End Using
         Catch ex As Exception
             Return False
         End Try
