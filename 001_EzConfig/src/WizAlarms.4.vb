@@ -318,8 +318,8 @@ Partial Public Class WizAlarms
 
     Private Sub LowFF_ValueChanged() Handles LowFF.Changed
         Try
-            ' The factor is set before the LoadingForm check but is used only when a locked value
-            ' is reloaded.
+            ' The factor is set before the LoadingForm check and is used both when a locked value
+            ' is reloaded and when a value is stored.
             Dim factor As Integer = 10
             If EDM.Cfg.units_idx > 0 Then
                 factor = 1
@@ -337,7 +337,7 @@ Partial Public Class WizAlarms
                 End If
                 LoadingForm = False
             Else
-                EDM.Cfg.ff_lo = Convert.ToInt32(LowFF.Value)
+                EDM.Cfg.ff_lo = Convert.ToInt32(LowFF.Value * factor)
             End If
         Catch Ex As Exception
         End Try
@@ -579,7 +579,7 @@ Partial Public Class WizAlarms
                 LoadAlarmCtl(HiTorque, CDec(EDM.GetHighLimit(MFD_MAP_IDX.REM_MAP_IDX) / 10), Not OnDisplay(MFD_MAP_IDX.REM_MAP_IDX), EDM.Cfg.TORQ_Primary)
                 LoadingForm = False
             Else
-                EDM.Cfg.Torque_lim = Convert.ToInt32(HiTorque.Value)
+                EDM.Cfg.Torque_lim = Convert.ToInt32(HiTorque.Value * 10)
             End If
         Catch ex As Exception
 
@@ -601,7 +601,7 @@ Partial Public Class WizAlarms
                 LoadAlarmCtl(HiNg, CDec(EDM.GetHighLimit(MFD_MAP_IDX.HCHT_MAP_IDX) / 10), Not OnDisplay(MFD_MAP_IDX.HCHT_MAP_IDX), EDM.Cfg.Ng_Primary)
                 LoadingForm = False
             Else
-                EDM.Cfg.Ng_hi_lim = Convert.ToInt32(HiNg.Value)
+                EDM.Cfg.Ng_hi_lim = Convert.ToInt32(HiNg.Value * 10)
             End If
         Catch ex As Exception
 
@@ -618,7 +618,7 @@ Partial Public Class WizAlarms
                 LoadAlarmCtl(LowNg, CDec(EDM.GetLowLimit(MFD_MAP_IDX.HCHT_MAP_IDX) / 10), Not OnDisplay(MFD_MAP_IDX.HCHT_MAP_IDX), EDM.Cfg.Ng_Primary)
                 LoadingForm = False
             Else
-                EDM.Cfg.Ng_lo_lim = Convert.ToInt32(LowNg.Value)
+                EDM.Cfg.Ng_lo_lim = Convert.ToInt32(LowNg.Value * 10)
             End If
         Catch ex As Exception
 
