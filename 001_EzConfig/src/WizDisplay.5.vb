@@ -324,7 +324,10 @@ Partial Public Class WizDisplay
             HighAlarm.Value = LowAlarm.Value
         End If
         If (HighAlarm.Value > GaugeMax.Value) Then
-            GaugeMax.Value = RoundToStepValue(HighAlarm.Value, GaugeMax.Increment)
+            Dim maxval As Decimal = RoundToStepValue(HighAlarm.Value, GaugeMax.Increment)
+            If (maxval < HighAlarm.Value) Then maxval = maxval + GaugeMax.Increment
+            If (maxval > GaugeMax.Maximum) Then GaugeMax.Maximum = maxval
+            GaugeMax.Value = maxval
         End If
         m_LoadingData = False
         GaugeChanged = True
@@ -348,7 +351,10 @@ Partial Public Class WizDisplay
         End If
         m_LoadingData = True
         If (HighAlarm.Value > GaugeMax.Value) Then
-            GaugeMax.Value = RoundToStepValue(HighAlarm.Value, GaugeMax.Increment)
+            Dim maxval As Decimal = RoundToStepValue(HighAlarm.Value, GaugeMax.Increment)
+            If (maxval < HighAlarm.Value) Then maxval = maxval + GaugeMax.Increment
+            If (maxval > GaugeMax.Maximum) Then GaugeMax.Maximum = maxval
+            GaugeMax.Value = maxval
         End If
         If (HighAlarm.Value < LowAlarm.Value) Then
             LowAlarm.Value = HighAlarm.Value
@@ -400,6 +406,7 @@ Partial Public Class WizDisplay
         If (HighAlarm.Value > GaugeMax.Value) Then
             Dim maxval As Decimal
             maxval = RoundToStepValue(HighAlarm.Value, GaugeMax.Increment)
+            If (maxval < HighAlarm.Value) Then maxval = maxval + GaugeMax.Increment
             ' Setting NumericUpDown.Value above Maximum throws, so Maximum is widened first to fit
             ' the rounded high alarm.
             If (maxval > GaugeMax.Maximum) Then
@@ -465,7 +472,7 @@ Partial Public Class WizDisplay
         End If
 
         If (System.Convert.ToDouble(step_val) <= 1) Then
-            newValue = CType((((value * 10) + add) \ (step_val * 10)) * step_val, Decimal)
+            newValue = Decimal.Truncate(((value * 10) + add) / (step_val * 10)) * step_val
         Else
             ' The integer division truncates, so adding half a step first turns the truncation
             ' into rounding.
