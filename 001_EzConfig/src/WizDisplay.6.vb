@@ -211,10 +211,10 @@ Exit_Path:
 
                 'Adding new band so ensure LL = as high as 1st orange, as low as 2nd orange and lower red limit
                 'IF 5th orange is increased, then increase red as well
-                If Band5.Value < Band4.Value Then Band5.Value = Band4.Value
-                If Band4.Value < Band3.Value Then Band4.Value = Band3.Value
-                If Band3.Value < Band2.Value Then Band3.Value = Band2.Value
                 If Band2.Value < Band1.Value Then Band2.Value = Band1.Value
+                If Band3.Value < Band2.Value Then Band3.Value = Band2.Value
+                If Band4.Value < Band3.Value Then Band4.Value = Band3.Value
+                If Band5.Value < Band4.Value Then Band5.Value = Band4.Value
             End If
 
             ' Alarm colours are locked before the band count and bands are applied, because
@@ -282,7 +282,7 @@ Exit_Path:
 
     Private Sub pointer_fixup()
         Dim i As Integer
-        Dim temp As Integer
+        Dim temp As Double
 
         Try
             ' A single adjacent-swap pass rather than a full sort. A needle dragged just past its
@@ -290,7 +290,7 @@ Exit_Path:
             For i = 0 To BandCnt.Value - 2
                 If Bands(i) > Bands(i + 1) Then
                     'Swap bands
-                    temp = CInt(Bands(i + 1))
+                    temp = Bands(i + 1)
                     Bands(i + 1) = Bands(i)
                     Bands(i) = temp
                 End If
@@ -484,6 +484,7 @@ Exit_Path:
             If infoData.cbDoNotShow.Checked = True Then
                 ScaleChangeMsgDisplayed = True
             End If
+            infoData.Dispose()
         End If
     End Sub
 
@@ -585,6 +586,7 @@ Exit_Path:
             If ((Not TurbineMode()) And (ctl.Tag = 12)) Or (ctl.Tag = 13) Then ctl.Scales(0).Ticks(1).Delta = CType(tick_delta, Single)
 
         Catch ex As Exception
+            DbgOut(ex.ToString)
         End Try
 
     End Sub
@@ -639,6 +641,7 @@ Exit_Path:
                 btnGaugeDefaults_Click(sender, e)
             End If
         Catch ex As Exception
+            DbgOut(ex.ToString)
         End Try
     End Sub
 End Class
