@@ -16,7 +16,7 @@ Partial Public Class WizDisplay
             ElseIf g.DispCfg.data_idx = 1 Then
                 ' Similar to voltage gauges, the Config Wizard sets data index 1 (RPM)
                 ' for the EGT. We just ignore it here and force them to pick one.
-                rbOAT_In_C_CheckedChanged(sender, e)
+                If rbOAT_In_C.Checked Then rbOAT_In_C_CheckedChanged(sender, e)
                 ' This exit is inside the Try, so NeedPreview and InitDetail at the end of the
                 ' method are left unchanged on this path.
                 Exit Sub
@@ -93,6 +93,7 @@ Partial Public Class WizDisplay
             End If
             Globals.DbgOut(g.Label & " gauge defaults loaded" & vbCr & "---------------------" & vbCr & g.ToString)
         Catch ex As Exception
+            Globals.DbgOut(ex.ToString)
         End Try
         NeedPreview = True
         InitDetail = False
@@ -539,10 +540,10 @@ Partial Public Class WizDisplay
     ' for RPM gauge (not using normal routine)
     Private Sub btnPreviewRPM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewRPM.Click
         Try
-            ' The decimal setting for gauge 9 depends on whether Band1 starts at 0 before the RPM
+            ' The decimal setting for gauge 9 depends on whether RPMBand1 starts at 0 before the RPM
             ' gauge is refreshed.
             Dim DisplayCfg As DisplayCfgData = Globals.EDM.GetGauge(9).DispCfg
-            If Band1.Value = 0 Then
+            If RPMBand1.Value = 0 Then
                 DisplayCfg.dp_loc = 24
             Else
                 DisplayCfg.dp_loc = 16
