@@ -435,15 +435,15 @@ Partial Public Class WizDisplay
             Select Case MapBandCnt.Value
                 Case 5
                     MAPBand4.HighOrLowLimit = False
-                    MAPBand5.HighOrLowLimit = EDM.Gauges(24).HighAlarmReqd
+                    MAPBand5.HighOrLowLimit = EDM.Gauges(14).HighAlarmReqd
                 Case 4
                     MAPBand3.HighOrLowLimit = False
-                    MAPBand4.HighOrLowLimit = EDM.Gauges(24).HighAlarmReqd
+                    MAPBand4.HighOrLowLimit = EDM.Gauges(14).HighAlarmReqd
                 Case 3
                     MAPBand2.HighOrLowLimit = False
-                    MAPBand3.HighOrLowLimit = EDM.Gauges(24).HighAlarmReqd
+                    MAPBand3.HighOrLowLimit = EDM.Gauges(14).HighAlarmReqd
                 Case Else
-                    MAPBand2.HighOrLowLimit = EDM.Gauges(24).HighAlarmReqd
+                    MAPBand2.HighOrLowLimit = EDM.Gauges(14).HighAlarmReqd
             End Select
 
             CType(MapGauge.Scales(0).Annulars(0), Shape).BackColor = MAPBand1.ColorValue
@@ -505,7 +505,8 @@ Partial Public Class WizDisplay
             ByVal e As System.EventArgs) Handles MapMax.LostFocus
 
         ' Text that differs from Value is an entry not yet committed, so it counts as a change.
-        If CDbl(MapMax.Text) <> MapMax.Value Then
+        Dim Entered As Double
+        If Not Double.TryParse(MapMax.Text, Entered) OrElse Entered <> MapMax.Value Then
             GaugeChanged = True
             NeedPreview = True
         End If
@@ -525,7 +526,8 @@ Partial Public Class WizDisplay
     Private Sub MapHiAlarm_LostFocus(ByVal sender As Object, _
             ByVal e As System.EventArgs) Handles MapHiAlarm.LostFocus
 
-        If CDbl(MapHiAlarm.Text) <> MapHiAlarm.Value Then
+        Dim Entered As Double
+        If Not Double.TryParse(MapHiAlarm.Text, Entered) OrElse Entered <> MapHiAlarm.Value Then
             GaugeChanged = True
             NeedPreview = True
         End If
@@ -546,7 +548,8 @@ Partial Public Class WizDisplay
     Private Sub MapMin_LostFocus(ByVal sender As Object, _
             ByVal e As System.EventArgs) Handles MapMin.LostFocus
 
-        If CDbl(MapMin.Text) <> MapMin.Value Then
+        Dim Entered As Double
+        If Not Double.TryParse(MapMin.Text, Entered) OrElse Entered <> MapMin.Value Then
             GaugeChanged = True
             NeedPreview = True
         End If
@@ -566,7 +569,8 @@ Partial Public Class WizDisplay
     Private Sub MapLoAlarm_LostFocus(ByVal sender As Object, _
             ByVal e As System.EventArgs) Handles MapLoAlarm.LostFocus
 
-        If CDbl(MapLoAlarm.Text) <> MapLoAlarm.Value Then
+        Dim Entered As Double
+        If Not Double.TryParse(MapLoAlarm.Text, Entered) OrElse Entered <> MapLoAlarm.Value Then
             GaugeChanged = True
             NeedPreview = True
         End If

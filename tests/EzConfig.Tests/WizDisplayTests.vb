@@ -219,6 +219,10 @@ Public Class WizDisplayTests
             Assert.Equal(defaults, Limits(10))
             Assert.Equal(defaults(1) / 10, h.Ctl("MAPBand2").Value, 3)
             Assert.Equal(defaults(1) / 10, h.Ctl("MapGauge").Scales(0).Annulars(1).StartValue, 3)
+            ' A maximum emptied by the user is left without an error.
+            Dim mapMax As Control = CType(h.Ctl("MapMax"), Control)
+            mapMax.Controls.OfType(Of TextBox)().Single().Text = ""
+            Raise(mapMax, "OnLostFocus")
         End Using
     End Sub
 End Class
