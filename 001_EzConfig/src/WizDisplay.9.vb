@@ -179,10 +179,9 @@ Partial Public Class WizDisplay
             Try
                 If Me.MapBandCnt.Value = 5 Then
                     ' The gauge scale must reach the top band. MapMax is raised when band 5 goes
-                    ' past it. A value outside the NumericUpDown's Minimum and Maximum throws, and
-                    ' the Catch below swallows it.
+                    ' past it, but never beyond the NumericUpDown's Maximum.
                     If MAPBand5.Value > Me.MapMax.Value Then
-                        Me.MapMax.Value() = CDec(Me.MAPBand5.Value())
+                        Me.MapMax.Value() = Math.Min(CDec(Me.MAPBand5.Value()), Me.MapMax.Maximum)
                     End If
 
                     If MAPBand5.Value < MAPBand4.Value Then
@@ -234,10 +233,10 @@ Partial Public Class WizDisplay
 
         Try
             EDM.LoadDfltDisplay()
-            LoadGaugeData()
             EDM.Cfg.OAT_Is_F = False
             EDM.Cfg.EGT_Is_F = False        ' default is °C
             EDM.Cfg.FPTransducer = 4        ' default is MSP4003
+            LoadGaugeData()
             EDM.DisplayChanged = True
             DbgOut("Default Gauge Values Loaded" & Chr(13) & "===============================")
             ' Turbine defaults cover gauges 0 to 27, two more than the piston set.
