@@ -219,7 +219,7 @@ Public Class WizFuel
         RTank.ForAftVisible = Not units_switch
 
         'Cheap way to detect desktop mode
-        If Not (My.Settings.DebugLevel And &H80) Then
+        If (My.Settings.DebugLevel And &H80) = 0 Then
             If EDM.ModelNumber = 950 Then DeskTopFineTuneMode = True
         End If
 
@@ -279,11 +279,11 @@ Public Class WizFuel
                         ' The aux alarm is loaded only when more than two tanks are reported.
                         If EDM.FuelTankCnt > 2 Then
                             If EDM.Cfg.Turbine_EDM Then
-                                LoadAlarmCtl(AuxLVLAlarm, EDM.GetLowLimit(7) / units_factor, Not Globals.OnDisplay(Globals.MFD_MAP_IDX.FF_MAP_IDX), EDM.Cfg.LVLL_Primary)
+                                LoadAlarmCtl(AuxLVLAlarm, EDM.GetLowLimit(7) / units_factor, Not Globals.OnDisplay(Globals.MFD_MAP_IDX.FF_MAP_IDX), EDM.Cfg.LVLR_Primary)
                             Else
                                 LoadAlarmCtl(AuxLVLAlarm, EDM.GetLowLimit(13) / units_factor, Not Globals.OnDisplay(Globals.MFD_MAP_IDX.RTL_MAP_IDX), EDM.Cfg.LVLR_Primary)
                             End If
-                            cbTankAlarm.Checked = True
+                            cbAuxTankAlarm.Checked = True
 
                         End If
 
