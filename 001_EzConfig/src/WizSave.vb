@@ -30,7 +30,7 @@ Public Class WizSave
         ' GMT precedes the hour format because its handler forces 24-hour.
         rbGMT.Checked = My.Settings.PreferGMT
         rb12Hour.Checked = My.Settings.Prefer12HourClock
-        TimePicker1.RunClock = True
+        TimePicker1.RunClock = cbSetClock.Checked
     End Sub
 
     Private Sub rbGMT_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbGMT.CheckedChanged
