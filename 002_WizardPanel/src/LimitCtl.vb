@@ -35,7 +35,7 @@ Public Class LimitCtl
             Color.BackColor = SelectColor(Value)
             ' Only the low three bits pick the item, so 195 And 7 gives 3 and the getter's output
             ' selects the same entry again.
-            Color.SelectedIndex = (Value And 7)
+            Color.SelectedIndex = Math.Min(CInt(Value And 7), 5)
         End Set
     End Property
 
