@@ -30,24 +30,23 @@ Public Class TELVERIA_UpDownCtl
     End Property
     ''' <summary>
     ''' Truncates toward negative infinity at DecimalPlaces digits, and more than 3 places acts as
-    ''' 0. With 2 places, 12.347 gives 12.34 and -1.235 gives -1.24. CInt throws OverflowException
-    ''' when the scaled value exceeds Integer range.
+    ''' 0. With 2 places, 12.347 gives 12.34 and -1.235 gives -1.24.
     ''' </summary>
     Private Function RoundUp(ByVal val As Double) As Double
-        Dim tempVal As Integer
+        Dim tempVal As Double
         Select Case UpDownCtl.DecimalPlaces
             Case 3
-                tempVal = CInt(Int(val * 1000))
+                tempVal = Int(val * 1000)
                 Return tempVal / 1000
             Case 2
-                tempVal = CInt(Int(val * 100))
+                tempVal = Int(val * 100)
                 Return tempVal / 100
             Case 1
-                tempVal = CInt(Int(val * 10))
+                tempVal = Int(val * 10)
                 Return tempVal / 10
             Case Else
 
-                tempVal = CInt(Int(val))
+                tempVal = Int(val)
                 Return tempVal
         End Select
     End Function
@@ -56,20 +55,20 @@ Public Class TELVERIA_UpDownCtl
     ''' gives -1.23.
     ''' </summary>
     Private Function RoundDown(ByVal val As Double) As Double
-        Dim tempVal As Integer
+        Dim tempVal As Double
         Select Case UpDownCtl.DecimalPlaces
             Case 3
-                tempVal = CInt(Fix(val * 1000))
+                tempVal = Fix(val * 1000)
                 Return tempVal / 1000
             Case 2
-                tempVal = CInt(Fix(val * 100))
+                tempVal = Fix(val * 100)
                 Return tempVal / 100
             Case 1
-                tempVal = CInt(Fix(val * 10))
+                tempVal = Fix(val * 10)
                 Return tempVal / 10
             Case Else
 
-                tempVal = CInt(Fix(val))
+                tempVal = Fix(val)
                 Return tempVal
         End Select
     End Function
