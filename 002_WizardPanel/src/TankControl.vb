@@ -389,8 +389,8 @@ Public Class TankControl
             If Not cboLocation.Items.Count > 0 Then
                 Exit Property
             End If
-            ' Index 1 is the second entry built by UpdateLocation.
-            cboLocation.SelectedIndex = IIf(Value, 1, 0)
+            ' The forward or aft entry is the last one built by UpdateLocation.
+            cboLocation.SelectedIndex = IIf(Value, cboLocation.Items.Count - 1, 0)
         End Set
     End Property
 
@@ -409,8 +409,8 @@ Public Class TankControl
 
     Property TankSize() As Decimal
         Get
-            ' Throws if the text is not a number in the current culture.
-            TankSize = CDec(TankSizeCtl.Text)
+            ' Throws if the text is not a number with a period decimal separator.
+            TankSize = Decimal.Parse(TankSizeCtl.Text, System.Globalization.CultureInfo.InvariantCulture)
         End Get
         Set(ByVal Value As Decimal)
             'Dont change this if the tank size is locked
@@ -620,13 +620,13 @@ Public Class TankControl
                 Case 5
                     ' The last visible row writes into the size box directly, so this updates even
                     ' while TankSizeLocked is set.
-                    TankSizeCtl.Text = Qty5.Value
+                    TankSizeCtl.Text = Qty5.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case 4
-                    TankSizeCtl.Text = Qty4.Value
+                    TankSizeCtl.Text = Qty4.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case 3
-                    TankSizeCtl.Text = Qty3.Value
+                    TankSizeCtl.Text = Qty3.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Case Else
-                    TankSizeCtl.Text = Qty2.Value
+                    TankSizeCtl.Text = Qty2.Value.ToString(System.Globalization.CultureInfo.InvariantCulture)
             End Select
 
         Catch ex As Exception

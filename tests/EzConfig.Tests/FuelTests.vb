@@ -123,6 +123,16 @@ Public Class FuelTests
             Assert.Equal(CInt(PN.FINISH_UP), Glb.PageIndex)
             Assert.Equal(60, Glb.EDM.MainTankSize)
             Assert.Equal(3000, Glb.EDM.Cfg.kf1)
+            ' Under a culture with a decimal comma the tank size still fills the last row as 60.
+            Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Try
+                fuel.LTank.TankSize = 60
+                fuel.LTank.NumPts = 3
+                Assert.Equal(60D, fuel.LTank.Quantity(2))
+            Finally
+                Threading.Thread.CurrentThread.CurrentCulture = culture
+            End Try
             Global.EzConfig.My.MyProject.Forms.Wizard.Close()
         End Using
     End Sub
