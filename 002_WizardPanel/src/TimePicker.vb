@@ -119,6 +119,7 @@ Public Class TimePicker
     ''' rewritten from Value. Text containing a colon passes without being parsed.
     ''' </summary>
     Protected Overrides Sub OnValidating(ByVal e As CancelEventArgs)
+        MyBase.OnValidating(e)
         ' Validate the text string 
         Dim ValidatedOK As Boolean = False
         Try
@@ -147,6 +148,7 @@ Public Class TimePicker
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         RunClock = False
+        MyBase.OnLoad(e)
     End Sub
 
     Private Sub m_TextBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_TextBox.Enter
