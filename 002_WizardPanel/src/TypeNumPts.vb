@@ -142,11 +142,13 @@ Public Class TypeNumPts
         ' The Decimal value is converted implicitly to Integer.
         m_NumPts = NumPtsUpDown.Value
         RaiseEvent NumPtsChanged(Me, m_NumPts)
+        Me.NumPts = m_NumPts
     End Sub
     Private Sub TypeNumPts_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus
         ' Typed text is not committed to Value until validation. This pushes it through so that
         ' ValueChanged fires.
-        If (NumPtsUpDown.Text <> NumPtsUpDown.Value) Then NumPtsUpDown.Value = NumPtsUpDown.Text
+        Dim typed As Decimal
+        If Decimal.TryParse(NumPtsUpDown.Text, typed) Then NumPtsUpDown.Value = Math.Max(NumPtsUpDown.Minimum, Math.Min(NumPtsUpDown.Maximum, typed))
     End Sub
     Private Sub cboSensorType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSensorType.SelectedIndexChanged
         ' Also fires when SensorTypeIndex is set from code.
