@@ -17,8 +17,14 @@ Partial Public Class WizardPanel
         Set(ByVal Value As String)
             ' FromFile keeps the file locked while the image is in use; missing or invalid files
             ' throw.
+            Dim oldImage As Image = Picture.Image
             Picture.Image = Image.FromFile(Value)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End Set
     End Property
+
+    Private Sub WizardPanel_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
+        If Picture.Image IsNot Nothing Then Picture.Image.Dispose()
+    End Sub
 
 End Class
