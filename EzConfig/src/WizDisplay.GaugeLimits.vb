@@ -324,10 +324,7 @@ Partial Public Class WizDisplay
             HighAlarm.Value = LowAlarm.Value
         End If
         If (HighAlarm.Value > GaugeMax.Value) Then
-            Dim maxval As Decimal = RoundToStepValue(HighAlarm.Value, GaugeMax.Increment)
-            If (maxval < HighAlarm.Value) Then maxval = maxval + GaugeMax.Increment
-            If (maxval > GaugeMax.Maximum) Then GaugeMax.Maximum = maxval
-            GaugeMax.Value = maxval
+            RaiseMaxToHighAlarm()
         End If
         m_LoadingData = False
         GaugeChanged = True
@@ -351,10 +348,7 @@ Partial Public Class WizDisplay
         End If
         m_LoadingData = True
         If (HighAlarm.Value > GaugeMax.Value) Then
-            Dim maxval As Decimal = RoundToStepValue(HighAlarm.Value, GaugeMax.Increment)
-            If (maxval < HighAlarm.Value) Then maxval = maxval + GaugeMax.Increment
-            If (maxval > GaugeMax.Maximum) Then GaugeMax.Maximum = maxval
-            GaugeMax.Value = maxval
+            RaiseMaxToHighAlarm()
         End If
         If (HighAlarm.Value < LowAlarm.Value) Then
             LowAlarm.Value = HighAlarm.Value
@@ -404,15 +398,7 @@ Partial Public Class WizDisplay
         End If
 
         If (HighAlarm.Value > GaugeMax.Value) Then
-            Dim maxval As Decimal
-            maxval = RoundToStepValue(HighAlarm.Value, GaugeMax.Increment)
-            If (maxval < HighAlarm.Value) Then maxval = maxval + GaugeMax.Increment
-            ' Setting NumericUpDown.Value above Maximum throws, so Maximum is widened first to fit
-            ' the rounded high alarm.
-            If (maxval > GaugeMax.Maximum) Then
-                GaugeMax.Maximum = maxval
-            End If
-            GaugeMax.Value = maxval
+            RaiseMaxToHighAlarm()
         End If
         m_LoadingData = False
         GaugeChanged = True
@@ -455,6 +441,17 @@ Partial Public Class WizDisplay
         If CDbl(temp) <> GaugeMax.Value Then
             GaugeMax_ValueChanged(sender, e)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Moves GaugeMax to the first step of its increment at or above HighAlarm. Setting
+    ''' NumericUpDown.Value above Maximum throws, so Maximum is widened first to fit that step.
+    ''' </summary>
+    Private Sub RaiseMaxToHighAlarm()
+        Dim maxval As Decimal = RoundToStepValue(HighAlarm.Value, GaugeMax.Increment)
+        If (maxval < HighAlarm.Value) Then maxval = maxval + GaugeMax.Increment
+        If (maxval > GaugeMax.Maximum) Then GaugeMax.Maximum = maxval
+        GaugeMax.Value = maxval
     End Sub
 
     ''' <summary>

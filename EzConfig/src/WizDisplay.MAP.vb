@@ -505,8 +505,7 @@ Partial Public Class WizDisplay
             ByVal e As System.EventArgs) Handles MapMax.LostFocus
 
         ' Text that differs from Value is an entry not yet committed, so it counts as a change.
-        Dim Entered As Double
-        If Not Double.TryParse(MapMax.Text, Entered) OrElse Entered <> MapMax.Value Then
+        If Val(MapMax.Text) <> MapMax.Value Then
             GaugeChanged = True
             NeedPreview = True
         End If
@@ -526,8 +525,7 @@ Partial Public Class WizDisplay
     Private Sub MapHiAlarm_LostFocus(ByVal sender As Object, _
             ByVal e As System.EventArgs) Handles MapHiAlarm.LostFocus
 
-        Dim Entered As Double
-        If Not Double.TryParse(MapHiAlarm.Text, Entered) OrElse Entered <> MapHiAlarm.Value Then
+        If Val(MapHiAlarm.Text) <> MapHiAlarm.Value Then
             GaugeChanged = True
             NeedPreview = True
         End If
@@ -548,8 +546,7 @@ Partial Public Class WizDisplay
     Private Sub MapMin_LostFocus(ByVal sender As Object, _
             ByVal e As System.EventArgs) Handles MapMin.LostFocus
 
-        Dim Entered As Double
-        If Not Double.TryParse(MapMin.Text, Entered) OrElse Entered <> MapMin.Value Then
+        If Val(MapMin.Text) <> MapMin.Value Then
             GaugeChanged = True
             NeedPreview = True
         End If
@@ -569,8 +566,7 @@ Partial Public Class WizDisplay
     Private Sub MapLoAlarm_LostFocus(ByVal sender As Object, _
             ByVal e As System.EventArgs) Handles MapLoAlarm.LostFocus
 
-        Dim Entered As Double
-        If Not Double.TryParse(MapLoAlarm.Text, Entered) OrElse Entered <> MapLoAlarm.Value Then
+        If Val(MapLoAlarm.Text) <> MapLoAlarm.Value Then
             GaugeChanged = True
             NeedPreview = True
         End If
