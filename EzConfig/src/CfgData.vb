@@ -828,13 +828,13 @@
    Public Property FuelCfgBits() As Integer
       Get
          ' The getter exposes only the upper nibble, the four tank switch bits. The setter
-         ' compares against that nibble but stores the whole value, so it also overwrites the low
-         ' nibble: assigning &H80 clears both LVLL_ALARM and LVLR_ALARM.
+         ' compares against that nibble and keeps the low nibble, so LVLL_ALARM and LVLR_ALARM
+         ' stay as they are.
          Return m_fuel_cfg_bits And &HF0
       End Get
       Set(ByVal Value As Integer)
          If (Value <> (m_fuel_cfg_bits And &HF0)) Then
-            m_fuel_cfg_bits = Value
+            m_fuel_cfg_bits = (m_fuel_cfg_bits And &HF) Or Value
             Changed()
          End If
       End Set
@@ -2384,9 +2384,9 @@
       '  We're going to make pressure data be uniform for all varieties of transducer
       Select Case FPTransducer
          ' FPTransducer reads cfg1 and cfg3, so this Select must stay after those words are
-         ' loaded. Transducers 1 and 2 are stored in steps of 5, giving a raw byte of 6 as 30.
-         ' Transducer 0 (fuel pressure off) and 3 to 8 fall to Case Else.
-         Case 1, 2
+         ' loaded. Transducers 1 and 2, and 0 (fuel pressure off) as on the write, are stored in
+         ' steps of 5, giving a raw byte of 6 as 30. Transducers 3 to 8 fall to Case Else.
+         Case 0, 1, 2
             '  Fuel pressure in 5 pound increments
             fp_lo = GetByte(Data, CfgArgs.fp_lo_n_hi) * 5
             fp_hi = GetByte(Data, CfgArgs.fp_lo_n_hi + 1S) * 5
@@ -2810,6 +2810,7 @@
 
          ' Tue Jun 17, 2008 : Added config options
          PutValue(PartNumber, data, CfgArgs.CfgOptions)
+         If (FullVersion > 107883) Then PutValue(m_TankConfigID, data, CfgArgs.TankCfgID)
 
          ' Mirrors the constructor's test: only blocks longer than 180 bytes get cfg4 to cfg10 and
          ' the extended fields.

@@ -188,7 +188,7 @@ Partial Public Class EDM9xx
         Get
             If m_Cfg.Blind_EDM_enable Then
                 Return 950
-            ElseIf m_Cfg.TELVERIA_Datastream_Enable Then
+            ElseIf (m_Cfg.TELVERIA_Datastream_Enable Or m_Cfg.LCD_enable) Then
                 If m_Cfg.Turbine_EDM Then
                     Return 931
                 Else
@@ -1195,8 +1195,8 @@ BuildDefault:
 #Region "Public Methods"
 
     ''' <summary>
-    ''' Any pending calibration change blocks saving; InitAmps, SetOATUp and CalibrateMAP set that
-    ''' flag. With nothing changed, the method returns True without contacting the unit.
+    ''' Any pending calibration change blocks saving; InitAmps, SetOATUp, SetOATDown and CalibrateMAP
+    ''' set that flag. With nothing changed, the method returns True without contacting the unit.
     ''' </summary>
     Public Function SaveAll() As Boolean
         Dim retries As Int32 = 3
@@ -1475,7 +1475,8 @@ BuildDefault:
     End Function
 
     ''' <summary>
-    ''' The temperature reply is three ASCII characters. Offline, the function returns 0.
+    ''' The temperature reply is three ASCII characters. Offline, or with no reply, the function
+    ''' returns 0.
     ''' </summary>
     Public Function GetOAT() As Double
         Dim response() As Byte
@@ -1485,6 +1486,7 @@ BuildDefault:
         If Not m_offline Then
             SendCommand("$O?", 3)
             response = GetResponse()
+            If response Is Nothing Then Return 0
 
             For b = 0 To 2
                 str = str & Chr(response(b))
@@ -1517,6 +1519,7 @@ BuildDefault:
                 SendCommand("$O-", 0)
                 m_Cal.reft_val -= 1
                 DbgOut("REFT = " & CInt(m_Cal.reft_val))
+                m_Cal.Changed = True
             End If
         Catch ex As Exception
             If (My.Settings.DebugLevel And DEBUG_FLAGS.EXCEPTIONS) <> 0 Then DbgOut(ex.ToString)
@@ -2464,7 +2467,7 @@ BuildDefault:
                 limit = Globals.EDM.Limits(19)
                 m_Cfg.rpm_hi = limit(limit.RangeCnt - 1)
             End If
-            If m_Cfg.rpm_lim < 2000 Then m_Cfg.rpm_lim = EDM.GetHighLimit(7)
+            If m_Cfg.rpm_lim < 2000 Then m_Cfg.rpm_lim = EDM.GetHighLimit(19)
             If m_Cfg.rpm_lim > m_Cfg.rpm_hi Then retStr = retStr & "RPM alarm > RPM maximum value" & vbCrLf
             If m_Cfg.TIT1_Enable And (m_Cfg.hi_tit < 500) Then m_Cfg.hi_tit = EDM.GetHighLimit(20)
             If m_Cfg.hi_cld < 20 Then m_Cfg.hi_cld = EDM.GetHighLimit(4)

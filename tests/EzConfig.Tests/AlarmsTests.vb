@@ -36,11 +36,15 @@ Public Class AlarmsTests
                 w.btnNext.PerformClick()
             Loop
             Assert.Equal(wanted, CInt(Glb.EDM.GetLowLimit(Glb.MFD_MAP_IDX.REM_MAP_IDX)))
+            ' An RPM alarm below 2000 is replaced on saving with the RPM gauge's high limit.
+            Glb.EDM.Cfg.rpm_lim = 0
+            Dim rpmAlarm As Integer = Glb.EDM.GetHighLimit(Glb.MFD_MAP_IDX.RPM_MAP_IDX)
             w.btnFinish.PerformClick()
             Assert.Equal("Configuration saved to the EDM", w.StatusBar1.Text)
             w.Close()
             Assert.True(Glb.EDM.Open("COM1", 19200), Glb.EDM.Status)
             Assert.Equal(wanted, Glb.EDM.Cfg.low_rem)
+            Assert.Equal(rpmAlarm, Glb.EDM.Cfg.rpm_lim)
             Assert.Equal(wanted, CInt(Glb.EDM.GetLowLimit(Glb.MFD_MAP_IDX.REM_MAP_IDX)))
         End Using
     End Sub

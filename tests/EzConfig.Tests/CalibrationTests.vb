@@ -222,6 +222,13 @@ Public Class CalibrationTests
                 Assert.True(Glb.EDM.Cal.Changed)
                 cal.OATUpDown.DownButton()
                 Assert.Equal("59", line.State("oatref", "59"))
+                ' A step down alone also marks the calibration as changed.
+                Glb.EDM.Cal.Changed = False
+                Glb.EDM.SetOATDown()
+                Assert.True(Glb.EDM.Cal.Changed)
+                ' With no reply to the temperature query the reading is 0, as offline.
+                Glb.EDM.Close()
+                Assert.Equal(0R, Glb.EDM.GetOAT())
             Finally
                 CloseWizard()
             End Try

@@ -138,6 +138,23 @@ Public Class FuelTests
     End Sub
 
     <Fact>
+    Public Sub TankSwitchBitsKeepTheLevelAlarmsAndTheTankConfigIdIsSaved()
+        Dim image(467) As Byte
+        Dim cfg As New Global.EzConfig.CfgData(image, 107, 885)
+        cfg.LVLL_Alarm_Enable = True
+        cfg.FuelCfgBits = Global.EzConfig.CfgData.FUEL_CfgBits.LEFT_SW_HIGH
+        Assert.True(cfg.LVLL_Alarm_Enable)
+        Assert.Equal(CInt(Global.EzConfig.CfgData.FUEL_CfgBits.LEFT_SW_HIGH), cfg.FuelCfgBits)
+        Glb.AutoLoad = True
+        Try
+            cfg.TankConfigID = 7
+        Finally
+            Glb.AutoLoad = False
+        End Try
+        Assert.Equal(7, New Global.EzConfig.CfgData(cfg.ToBytes(image), 107, 885).TankConfigID)
+    End Sub
+
+    <Fact>
     Public Sub ChangingUnitsConvertsAndReloadsThePage()
         Using line As New EdmLine(True), a As New Answerer()
             Dim fuel As Global.EzConfig.WizFuel = FuelPage()

@@ -71,6 +71,10 @@ Public Class ProbesLcdSaveTests
             page.cbFP1.Checked = False
             Assert.False(page.cbFP1.Checked)
             Assert.False(Glb.EDM.Cfg.FuelP_Enable)
+            ' The pressure limits are kept in the steps they are read in while fuel pressure is off.
+            Dim fpHigh As Integer = Glb.EDM.Cfg.fp_hi
+            FinishAndReopen(w)
+            Assert.Equal(fpHigh, Glb.EDM.Cfg.fp_hi)
         End Using
     End Sub
 
@@ -89,6 +93,8 @@ Public Class ProbesLcdSaveTests
         Using line As New EdmLine(True)
             Dim w As Global.EzConfig.Wizard = Connected()
             Glb.EDM.Cfg.cfg3 = Glb.EDM.Cfg.cfg3 Or Global.EzConfig.CfgData.Cfg3Bits.LCD_Enable
+            ' The defaults Open loads for a unit that holds the bit: an EDM930's endurance scale.
+            Assert.True(Glb.EDM.LoadDefaults())
             NextTo(w, PN.LCD_CFG)
             Assert.Equal(CInt(PN.LCD_CFG), Glb.PageIndex)
             Dim lcd As Global.EzConfig.WizLCDCcfg = Glb.Pages(PN.LCD_CFG)
@@ -97,6 +103,7 @@ Public Class ProbesLcdSaveTests
             Dim wanted As Boolean = lcd.cbStats.Checked
             FinishAndReopen(w)
             Assert.Equal("EDM930", Glb.EDM.ModelName)
+            Assert.StartsWith("790000-C", Glb.EDM.PartNumber)
             Assert.Equal(wanted, Glb.EDM.Cfg.ShowStats)
         End Using
     End Sub
